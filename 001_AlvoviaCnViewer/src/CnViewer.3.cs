@@ -164,7 +164,7 @@ namespace Alvovia.CnViewer
 		private bool SetCmdLineOpen(string[] args)
 		{
 			bool isCommand = false;
-			Int64 commandLine = (Int64)CommandOption.None;
+			Int64 commandLine = (Int64)EmCmdOption.none;
 			// 複数オープンに対応
 			ArrayList argsFilePath =new ArrayList();
 			String argsPrinter = String.Empty; 
@@ -189,32 +189,32 @@ namespace Alvovia.CnViewer
 					// -p and -pt exclude each other, and the later switch on the command line
 					// wins. Here Print_Set is cleared before Print is set, so only one print mode
 					// stays active.
-					if((commandLine & (Int64)CommandOption.Print_Set) == (Int64)CommandOption.Print_Set)
+					if((commandLine & (Int64)EmCmdOption.pt) == (Int64)EmCmdOption.pt)
 					{
-						commandLine -= (Int64)CommandOption.Print_Set;
+						commandLine -= (Int64)EmCmdOption.pt;
 					}
-					commandLine |= (Int64)CommandOption.Print;
+					commandLine |= (Int64)EmCmdOption.p;
 					isCommand = true;
 				}
 				#endregion
 				#region -pt
 				else if(argsItem.Equals(CMD_OPTION_PT))
 				{
-					if((commandLine & (Int64)CommandOption.Print) == (Int64)CommandOption.Print)
+					if((commandLine & (Int64)EmCmdOption.p) == (Int64)EmCmdOption.p)
 					{
 						// Clears the Print bit by subtracting one, which works only while Print is
-						// the lowest bit of CommandOption. The Print_Set branch for -p clears its
+						// the lowest bit of EmCmdOption. The Print_Set branch for -p clears its
 						// flag with an explicit subtraction instead.
 						commandLine--;
 					}
-					commandLine |= (Int64)CommandOption.Print_Set; 
+					commandLine |= (Int64)EmCmdOption.pt; 
 					isCommand = true;
 				}
 				#endregion
 				#region -mp
 				else if(argsItem.Equals(CMD_OPTION_MP))
 				{
-					commandLine |= (Int64)CommandOption.MaximumMain;
+					commandLine |= (Int64)EmCmdOption.mp;
 					isCommand = true;
 					this.maxWindow = true;
 				}
@@ -222,7 +222,7 @@ namespace Alvovia.CnViewer
 				#region -mc
 				else if(argsItem.Equals(CMD_OPTION_MC))
 				{
-					commandLine |= (Int64)CommandOption.MaximumChild;
+					commandLine |= (Int64)EmCmdOption.mc;
 					isCommand = true;
 					this.maxChildWindow = true;
 				}
@@ -234,7 +234,7 @@ namespace Alvovia.CnViewer
 					// as a command-line start.
 					if(argsItem.Length > CMD_OPTION_SC.Length +1)
 					{
-						commandLine |= (Int64)CommandOption.SetScale;
+						commandLine |= (Int64)EmCmdOption.sc;
 						// Keeps everything after the first colon. For example, "-sc:150%" gives
 						// "150%", which SetCmbScale receives later in OpenDocument.
 						option_sc = argsItem.Remove(0, argsItem.IndexOf(":")+1 );
@@ -245,7 +245,7 @@ namespace Alvovia.CnViewer
 				#region -sw
 				else if(argsItem.Equals(CMD_OPTION_SW))
 				{
-					commandLine |= (Int64)CommandOption.SetScale_W;
+					commandLine |= (Int64)EmCmdOption.sw;
 					option_sw = true;
 					isCommand = true;
 				}
@@ -253,7 +253,7 @@ namespace Alvovia.CnViewer
 				#region -tu
 				else if(argsItem.Equals(CMD_OPTION_TU))
 				{
-					commandLine |= (Int64)CommandOption.SetScale_T;
+					commandLine |= (Int64)EmCmdOption.tu;
 					option_tu = true;
 					isCommand = true;
 				}
@@ -281,7 +281,7 @@ namespace Alvovia.CnViewer
 								{
 									// Without -pt, a matching printer name is ignored. It is
 									// accepted only when -pt came earlier on the line.
-									if((commandLine & (Int64)CommandOption.Print_Set) != (Int64)CommandOption.Print_Set)
+									if((commandLine & (Int64)EmCmdOption.pt) != (Int64)EmCmdOption.pt)
 									{
 										break;
 									}
@@ -321,7 +321,7 @@ namespace Alvovia.CnViewer
 
 					// -pt with no usable printer name closes the opened document and ends startup
 					// instead of printing to the default printer.
-					if((commandLine & (Int64)CommandOption.Print_Set) == (Int64)CommandOption.Print_Set)
+					if((commandLine & (Int64)EmCmdOption.pt) == (Int64)EmCmdOption.pt)
 					{
 						if(argsPrinter.Equals(String.Empty))
 						{
@@ -334,7 +334,7 @@ namespace Alvovia.CnViewer
 					}
 
 					// 印刷
-					if((commandLine & (Int64)CommandOption.Print_Set) == (Int64)CommandOption.Print_Set || (commandLine & (Int64)CommandOption.Print) == (Int64)CommandOption.Print)
+					if((commandLine & (Int64)EmCmdOption.pt) == (Int64)EmCmdOption.pt || (commandLine & (Int64)EmCmdOption.p) == (Int64)EmCmdOption.p)
 					{
 						int tabPageCnt = tabControl.TabPages.Count;
 						// 最後に開いたドキュメント動作
@@ -347,7 +347,7 @@ namespace Alvovia.CnViewer
 							{
 								try
 								{
-									if((commandLine & (Int64)CommandOption.Print_Set) == (Int64)CommandOption.Print_Set)
+									if((commandLine & (Int64)EmCmdOption.pt) == (Int64)EmCmdOption.pt)
 									{
 										// プリンタの指定
 										if(!(argsPrinter.Equals(printDocument.PrinterSettings.PrinterName)))
@@ -378,7 +378,7 @@ namespace Alvovia.CnViewer
 				}
 				else
 				{
-					if((commandLine & (Int64)CommandOption.Print_Set) == (Int64)CommandOption.Print_Set || (commandLine & (Int64)CommandOption.Print) == (Int64)CommandOption.Print)
+					if((commandLine & (Int64)EmCmdOption.pt) == (Int64)EmCmdOption.pt || (commandLine & (Int64)EmCmdOption.p) == (Int64)EmCmdOption.p)
 					{
 						// オープンドキュメント無指定エラー
 						ShowMessageBox(stringTable.GetString("Alvovia.CxCommon.Error.OpenDocument"),

@@ -8,7 +8,6 @@ using Alvovia.CxCommon;
 using Alvovia.CxCommon.Control;
 using Alvovia.CxCommon.Control.View;
 using Alvovia.CxCommon.Fed;
-using Alvovia.CxCommon.Fed.Object;
 using Alvovia.CxCommon.Fed.Printer;
 using Alvovia.CxCommon.Util;
 using Pagekind = Alvovia.CxCommon.Control.View.ViewControl;

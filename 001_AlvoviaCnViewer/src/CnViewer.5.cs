@@ -12,7 +12,6 @@ using System.Drawing.Imaging;
 using Alvovia.CxCommon.Control;
 using Alvovia.CxCommon.Control.View;
 using Alvovia.CxCommon.Fed;
-using Alvovia.CxCommon.Fed.Object;
 using Alvovia.CxCommon.Res;
 using Alvovia.CxCommon.Util;
 using Alvovia.CxCommon.Fed.Printer;

@@ -11,10 +11,6 @@ using Alvovia.CxCommon.Draw;
 using Alvovia.CxCommon.Control.View;
 
 
-using Alvovia.CxCommon.Document;
-using Alvovia.CxCommon.Collection;
-using Alvovia.CxCommon.Win32;
-using Alvovia.CxCommon.Draw.DrawData;
 
 namespace Alvovia.CnViewer
 {
