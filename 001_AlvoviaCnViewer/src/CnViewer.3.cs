@@ -563,7 +563,11 @@ namespace Alvovia.CnViewer
 					_tabPage.Name = fileName;
 					_tabPage.BorderStyle = BorderStyle.Fixed3D;
 					_tabPage.ImageIndex = DOCUMENT_IMAGE_PRINT_OK;
+					// Mono selects a first page as it is added and raises SelectedIndexChanged before the
+					// child window exists; .NET does not, so the handler is held off for the add.
+					tabControl.SelectedIndexChanged -= new EventHandler(this.tabControl_SelectedIndexChanged);
 					tabControl.TabPages.Add(_tabPage);
+					tabControl.SelectedIndexChanged += new EventHandler(this.tabControl_SelectedIndexChanged);
 			
 					ChildForm _childForm = new ChildForm();
 					_childForm.MdiParent = this;

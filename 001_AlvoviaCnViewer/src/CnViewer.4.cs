@@ -78,6 +78,9 @@ namespace Alvovia.CnViewer
                 if (cmbScale.Items.Count > 10)
                     cmbScale.Items.RemoveAt(1);
 
+                // Mono keeps index 0 selected across the insert, so selecting it again would raise no
+                // SelectedIndexChanged and the view would keep its scale; the selection is cleared first.
+                cmbScale.SelectedIndex = -1;
                 cmbScale.SelectedIndex = 0;
                 cmbScale.SelectAll();
             }
