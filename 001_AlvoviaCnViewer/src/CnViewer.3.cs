@@ -57,8 +57,8 @@ namespace Alvovia.CnViewer
 			// 起動時のコマンドライン解析
 			if (SetCmdLineOpen(Environment.GetCommandLineArgs()))
 			{
-				// アプリケーション終了
-				Close();
+				// アプリケーション終了 (Mono fails when a form closes inside Load: it closes once the loop runs.)
+				BeginInvoke(new MethodInvoker(Close));
 				return;
 			}
 
@@ -340,7 +340,8 @@ namespace Alvovia.CnViewer
 						// 最後に開いたドキュメント動作
 						for(int i=0 ; i < tabPageCnt ; i++)
 						{
-							tabControl.SelectedIndex = i;
+							// Past the last tab Windows keeps the selection; Mono clears it, so the index stops at the last tab.
+							tabControl.SelectedIndex = Math.Min(i, tabControl.TabCount - 1);
 							ViewControl viewCtl = GetCurrentViewCtl();
 							
 							if(viewCtl != null)
@@ -915,7 +916,8 @@ namespace Alvovia.CnViewer
 
 				UpdatePrinterSettings();
 
-				if(sender == menuPrint)
+				// From a menu (Mono hands its MDI menu's copy of the item as sender), the print dialog asks first.
+				if(sender is MenuItem)
 				{
 					try
 					{

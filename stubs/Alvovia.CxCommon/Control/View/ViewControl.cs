@@ -200,7 +200,9 @@ namespace Alvovia.CxCommon.Control.View
 
 		public void PrintOut() { PrintOut(false); }
 
-		/// <summary>Prints the pages marked to print, FromPage to ToPage (all pages when allPages), at PrintScale.</summary>
+		/// <summary>Prints the pages marked to print, FromPage to ToPage (all pages when allPages), each as on
+		/// screen: PrintFit fits the printable area, the other modes print at PrintScale. PrintFrame takes the
+		/// document's paper, PrintHeadOffSet moves the drawing back by the printer's hard margins.</summary>
 		public void PrintOut(bool allPages)
 		{
 			List<int> pages = new List<int>();
@@ -210,12 +212,36 @@ namespace Alvovia.CxCommon.Control.View
 			}
 			if (pages.Count == 0) return;
 			int next = 0;
+			QueryPageSettingsEventHandler queryPage = delegate(object sender, QueryPageSettingsEventArgs e)
+			{
+				if (PrintFrame) SetPaper(e.PageSettings, pages[next]);
+			};
 			PrintPageEventHandler printPage = delegate(object sender, PrintPageEventArgs e)
 			{
-				// The page graphics count in 1/100 inch: 14.4 twips each.
-				DrawPage(e.Graphics, PageObject(pages[next]), PrintScale / 100f / 14.4f);
+				CxPageSetting paper = PageObject(pages[next]).PageList[0];
+				// Mono's printer graphics place text right only in points: 20 twips each. Margins and paper
+				// sizes count in 1/100 inch: 14.4 twips each.
+				e.Graphics.PageUnit = GraphicsUnit.Point;
+				float hardX = e.PageSettings.HardMarginX, hardY = e.PageSettings.HardMarginY, scale = PrintScale / 100f;
+				if (PrintMode == EmPrintMode.PrintFit)
+				{
+					PaperSize size = e.PageSettings.PaperSize;
+					bool turned = e.PageSettings.Landscape;
+					scale = Math.Min(((turned ? size.Height : size.Width) - 2 * hardX) * 14.4f / paper.PaperWidth,
+						((turned ? size.Width : size.Height) - 2 * hardY) * 14.4f / paper.PaperLength);
+				}
+				if (PrintHeadOffSet) e.Graphics.TranslateTransform(-hardX * 0.72f, -hardY * 0.72f);
+				DrawPage(e.Graphics, PageObject(pages[next]), scale / 20);
 				e.HasMorePages = ++next < pages.Count;
 			};
+			// Mono sizes the whole job by the default page settings: they take the first page's paper.
+			PageSettings defaults = Printer.DefaultPageSettings;
+			if (PrintFrame)
+			{
+				Printer.DefaultPageSettings = (PageSettings)defaults.Clone();
+				SetPaper(Printer.DefaultPageSettings, pages[0]);
+			}
+			Printer.QueryPageSettings += queryPage;
 			Printer.PrintPage += printPage;
 			try
 			{
@@ -223,8 +249,21 @@ namespace Alvovia.CxCommon.Control.View
 			}
 			finally
 			{
+				Printer.QueryPageSettings -= queryPage;
 				Printer.PrintPage -= printPage;
+				Printer.DefaultPageSettings = defaults;
 			}
+		}
+
+		/// <summary>Sets the page's paper (1/100 inch, the portrait sheet's sides) and orientation.</summary>
+		private void SetPaper(PageSettings settings, int page)
+		{
+			CxPageSetting paper = PageObject(page).PageList[0];
+			bool landscape = paper.Orientation == EmOrientation.Landscape;
+			int width = (int)Math.Round((landscape ? paper.PaperLength : paper.PaperWidth) / 14.4);
+			int length = (int)Math.Round((landscape ? paper.PaperWidth : paper.PaperLength) / 14.4);
+			settings.PaperSize = new PaperSize("Custom", width, length);
+			settings.Landscape = landscape;
 		}
 		#endregion
 
