@@ -247,7 +247,7 @@ Public Class CommonUtil
     Public Shared Sub Open_ReporsViewer(ByVal strFolderName As String, ByVal strOutPutFileName As String)
         Dim p As New System.Diagnostics.Process
         Try
-            p.StartInfo.FileName = """" & strFolderName & "\Alvovia.CnViewer.exe"""
+            p.StartInfo.FileName = System.IO.Path.Combine(strFolderName, "Alvovia.CnViewer.exe")
             p.StartInfo.Arguments = "/mc """ & strOutPutFileName & """"
             'Viewerの起動実行
             p.Start()

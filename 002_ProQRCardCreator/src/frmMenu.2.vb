@@ -183,6 +183,30 @@ Partial Public Class frmMenu
         End If
     End Sub
 
+    Private Sub ComLabel_MouseDown(sender As Object, e As MouseEventArgs) Handles Label1.MouseDown, Label2.MouseDown, Label3.MouseDown, Label4.MouseDown, Label5.MouseDown, Label6.MouseDown, Label7.MouseDown, Label8.MouseDown, Label9.MouseDown, Label10.MouseDown, Label11.MouseDown _
+            , pnlQrCode.MouseDown, picOwner.MouseDown, picLogo.MouseDown
+        ' The pressed item is selected by its Highlight background; with Ctrl held the others stay
+        ' selected. The QR code is drawn over the panel, so its background colour follows too.
+        If (Control.ModifierKeys And Keys.Control) <> Keys.Control Then
+            For i As Integer = 0 To lblDispArray.Length - 1
+                lblDispArray(i).BackColor = Color.Transparent
+            Next
+            picLogo.BackColor = Color.Transparent
+            picOwner.BackColor = Color.Transparent
+            pnlQrCode.BackColor = Color.Transparent
+            bcCommon.BackGroundColor = Color.Transparent
+        End If
+        sender.BackColor = SystemColors.Highlight
+        If sender Is pnlQrCode Then
+            bcCommon.BackGroundColor = SystemColors.Highlight
+        End If
+        ' The grab offset is measured the way ComLabel_MouseMove places the item, so dragging
+        ' keeps the item under the same point of the cursor.
+        Dim mousePos As Size = Me.PointToClient(Cursor.Position)
+        txtMoveSize = New Size(mousePos.Width - Me.picPreview.Left - sender.Left, mousePos.Height - Me.picPreview.Top - sender.Top)
+        Me.Cursor = Cursors.SizeAll
+    End Sub
+
     Private Sub ComLabel_MouseUp(sender As Object, e As MouseEventArgs) Handles Label1.MouseUp, Label2.MouseUp, Label3.MouseUp, Label4.MouseUp, Label5.MouseUp, Label6.MouseUp, Label7.MouseUp, Label8.MouseUp, Label9.MouseUp, Label10.MouseUp, Label11.MouseUp _
             , pnlQrCode.MouseUp, picOwner.MouseUp, picLogo.MouseUp
         Me.Cursor = Cursors.Default

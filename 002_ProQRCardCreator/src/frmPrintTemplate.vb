@@ -92,12 +92,12 @@ Public Class frmPrintTemplate
     ''' <summary>
     ''' Controls with TabStop False keep their colour. sender is late-bound here.
     ''' </summary>
-    Private Sub Set_ComTextRisetColor(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Set_ComTextRisetColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbFileName.Leave, chkLineOk.Leave
         If sender.TabStop = False Then Exit Sub
         sender.BackColor = Color.Empty
     End Sub
 
-    Private Sub Set_ComTextSelectColor(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Set_ComTextSelectColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbFileName.Enter, chkLineOk.Enter
 
         If sender.TabStop = False Then Exit Sub
         sender.BackColor = Color.LemonChiffon
