@@ -29,7 +29,7 @@ Public Class DesignerTests
         Assert.True(f.txtLabelTitle.ReadOnly)
         Dim chosen As New Font(FontFamily.GenericSerif, 20)
         Steps(Function()
-                  Dim dlg = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name = "DialogForm")
+                  Dim dlg = Dialog()
                   If dlg Is Nothing Then Return False
                   CType(Field(dlg, "owner"), FontDialog).Font = chosen
                   dlg.DialogResult = DialogResult.OK
@@ -95,7 +95,7 @@ Public Class DesignerTests
         Press(f.picLogo)
         Assert.True(f.pnlDispImage.Visible)
         Steps(Function()
-                  Dim dlg = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name = "DialogForm")
+                  Dim dlg = Dialog()
                   If dlg Is Nothing Then Return False
                   Dim ofd = Field(dlg, "owner")
                   CType(Field(ofd, "fileNameComboBox"), ComboBox).Text = picture

@@ -66,10 +66,11 @@ Public Class SavedLayoutTests
         f.btnAllSelect.PerformClick()
         f.btnOK.PerformClick()
         f.chkLineOk.Checked = True
-        Dim before = PreviewFiles()
+        Dim folder = IO.Path.Combine(AppDir, "PreviewFiles")
+        If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
         Dim viewer = Task.Run(AddressOf StopViewerOnceStarted)
         f.btnPreview.PerformClick()
-        Dim written = PreviewFiles().Except(before).Single()
+        Dim written = IO.Path.GetFileName(IO.Directory.GetFiles(folder, "Card_*.rsi").Single())
         Assert.Matches("Alvovia.CnViewer.exe /mc .*PreviewFiles.Card_\d{8}_\d{4}\.rsi", viewer.Result)
         Assert.EndsWith(written & " ", viewer.Result)
 
@@ -78,11 +79,6 @@ Public Class SavedLayoutTests
         f.btnExit.PerformClick()
         Assert.Equal(DialogResult.Cancel, f.DialogResult)
     End Sub
-
-    Private Shared Function PreviewFiles() As String()
-        Dim folder = IO.Path.Combine(AppDir, "PreviewFiles")
-        Return If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder, "Card_*.rsi").Select(AddressOf IO.Path.GetFileName).ToArray(), {})
-    End Function
 
     ''' <summary>Waits for the viewer that the preview starts (from this folder), lets it open the
     ''' document, then ends it by its id; returns its command line.</summary>

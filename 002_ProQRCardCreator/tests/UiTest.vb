@@ -12,6 +12,7 @@ Public MustInherit Class UiTest
     Protected Shared ReadOnly AppDir As String = AppDomain.CurrentDomain.BaseDirectory
     Protected Const LicenceKey As String = "Software\ExampleVendor\ProQRCardCreator\License"
     Protected ReadOnly Messages As New List(Of String)
+    Private ReadOnly Seen As New List(Of Form)
 
     Shared Sub New()
         ' Mono keeps HKCU under $HOME/.mono/registry and fixes that folder on first use.
@@ -23,9 +24,6 @@ Public MustInherit Class UiTest
     Protected Sub New()
         Environment.CurrentDirectory = AppDir
         Application.DoEvents()
-        ' clsMain.Main leaves its single-start mutex to the collector.
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
         For Each f In IO.Directory.GetFiles(IO.Path.Combine(AppDir, "Data"), "*.csv")
             IO.File.Delete(f)
         Next
@@ -33,9 +31,14 @@ Public MustInherit Class UiTest
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+        ' The program leaves its dialogs to the collector, and Mono's finalizer of a form still
+        ' reaches for its owner: they go first, while the owners are alive.
+        For Each f In Seen.Concat(Application.OpenForms.Cast(Of Form)()).ToList()
             f.Dispose()
         Next
+        ' clsMain.Main leaves its single-start mutex to the collector too.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
     End Sub
 
     ''' <summary>Runs the steps in turn on a UI timer, each on every tick until it returns True.</summary>
@@ -49,8 +52,18 @@ Public MustInherit Class UiTest
         t.Start()
     End Sub
 
-    Protected Shared Function Shown(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+    Protected Function Shown(Of T As Form)() As T
+        Return Keep(Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible))
+    End Function
+
+    ''' <summary>Mono's own dialog window (font, file) while one is open.</summary>
+    Protected Function Dialog() As Form
+        Return Keep(Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm"))
+    End Function
+
+    Private Function Keep(Of T As Form)(f As T) As T
+        If f IsNot Nothing Then Seen.Add(f)
+        Return f
     End Function
 
     ''' <summary>Answers the open message box, keeping its text in Messages; False while none is open.</summary>
@@ -62,8 +75,9 @@ Public MustInherit Class UiTest
         Return True
     End Function
 
+    ''' <summary>Clicks a button once the current timer tick is over, since the click may open a modal window.</summary>
     Protected Shared Function Click(b As Button) As Boolean
-        b?.PerformClick()
+        b?.BeginInvoke(New MethodInvoker(AddressOf b.PerformClick))
         Return b IsNot Nothing
     End Function
 
