@@ -19,7 +19,7 @@ Public Class frmOpenTemplate
         Me.ActiveControl = cmbFileName
     End Sub
 
-    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+    Protected Overridable Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
