@@ -11,61 +11,18 @@ using Xunit;
 namespace Alvovia.CnViewer.Tests
 {
 	/// <summary>The viewer's dialogs: find, options, page move, zoom and page setup, answered as a user would.</summary>
-	public class DialogTests : IDisposable
+	public class DialogTests : ViewerTest
 	{
-		private readonly CnViewer viewer;
-
 		public DialogTests()
 		{
-			Thread.CurrentThread.CurrentUICulture = new CultureInfo("en-US");
 			viewer = new CnViewer();
 			viewer.Show();
 			Call("OpenDocument", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "sample.rsx"));
 		}
 
-		public void Dispose()
-		{
-			viewer.Dispose();
-		}
-
-		private static T Get<T>(object owner, Type type, string name)
-		{
-			return (T)type.GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(owner);
-		}
-
-		private T Get<T>(string name)
-		{
-			return Get<T>(viewer, typeof(CnViewer), name);
-		}
-
-		private object Call(string name, params object[] args)
-		{
-			return typeof(CnViewer).GetMethod(name, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(viewer, args);
-		}
-
 		private ViewControl View
 		{
 			get { return (ViewControl)Call("GetCurrentViewCtl"); }
-		}
-
-		/// <summary>Answers the next modal dialog of type T once it is shown.</summary>
-		private static void Answer<T>(Action<T> answer) where T : Form
-		{
-			System.Windows.Forms.Timer timer = new System.Windows.Forms.Timer();
-			timer.Interval = 100;
-			timer.Tick += delegate
-			{
-				foreach (Form form in Application.OpenForms)
-				{
-					if (form is T && form.Visible)
-					{
-						timer.Dispose();
-						answer((T)form);
-						return;
-					}
-				}
-			};
-			timer.Start();
 		}
 
 		/// <summary>Opens the find dialog from the viewer, enters the text, presses Next and closes it.</summary>

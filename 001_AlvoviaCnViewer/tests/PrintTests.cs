@@ -13,31 +13,15 @@ using Xunit;
 namespace Alvovia.CnViewer.Tests
 {
 	/// <summary>Printing on the cups-pdf queue: each job is read back from the PDF that cups-pdf writes.</summary>
-	public class PrintTests : IDisposable
+	public class PrintTests : ViewerTest
 	{
-		private CnViewer viewer;
 		private readonly string[] pdfsBefore = Directory.GetFiles(PdfFolder(), "*.pdf");
-
-		public PrintTests()
-		{
-			Thread.CurrentThread.CurrentUICulture = new CultureInfo("en-US");
-		}
-
-		public void Dispose()
-		{
-			if (viewer != null) viewer.Dispose();
-		}
 
 		internal void Open()
 		{
 			viewer = new CnViewer();
 			viewer.Show();
 			Call("OpenDocument", Data("sample.rsx"));
-		}
-
-		private static T Get<T>(object owner, string name)
-		{
-			return (T)owner.GetType().GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(owner);
 		}
 
 		internal string[] PressPrint()
@@ -53,19 +37,9 @@ namespace Alvovia.CnViewer.Tests
 			return state.Concat(new[] { Status }).ToArray();
 		}
 
-		private object Call(string name, params object[] args)
-		{
-			return typeof(CnViewer).GetMethod(name, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(viewer, args);
-		}
-
 		private string Status
 		{
 			get { return Get<StatusBarPanel>(viewer, "statusMessage").Text; }
-		}
-
-		private static string Data(string file)
-		{
-			return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", file);
 		}
 
 		/// <summary>The folder named by the Out line of cups-pdf's settings.</summary>
@@ -107,26 +81,6 @@ namespace Alvovia.CnViewer.Tests
 		private static int Pages(string text)
 		{
 			return text.Count(c => c == '\f');
-		}
-
-		/// <summary>Answers the next modal form whose type name ends in name, once it is shown.</summary>
-		private static void Answer(string name, Action<Form> answer)
-		{
-			System.Windows.Forms.Timer timer = new System.Windows.Forms.Timer();
-			timer.Interval = 100;
-			timer.Tick += delegate
-			{
-				foreach (Form form in Application.OpenForms)
-				{
-					if (form.GetType().Name.EndsWith(name) && form.Visible)
-					{
-						timer.Dispose();
-						answer(form);
-						return;
-					}
-				}
-			};
-			timer.Start();
 		}
 
 		private static Control Find(Control parent, string text)
