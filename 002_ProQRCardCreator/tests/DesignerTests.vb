@@ -94,6 +94,9 @@ Public Class DesignerTests
         Dim picture = IO.Path.Combine(AppDir, "ビジネス", "02_グレー.png")
         Press(f.picLogo)
         Assert.True(f.pnlDispImage.Visible)
+        ' Mono's file dialog makes thumbnails of its first folder's pictures on a thread that waits
+        ' for this one, and closing it meanwhile deadlocks: it starts in a folder with no pictures.
+        GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("SetValue").Invoke(Nothing, {"FileDialog", "LastFolder", IO.Path.Combine(AppDir, "Data")})
         Steps(Function()
                   Dim dlg = Dialog()
                   If dlg Is Nothing Then Return False
