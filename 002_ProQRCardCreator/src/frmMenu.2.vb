@@ -124,6 +124,7 @@ Partial Public Class frmMenu
         ' which aborts loading.
         Dim curFileFolder As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) + ConfigurationManager.AppSettings("BusinessCurFolder")
         jpgFiles = System.IO.Directory.GetFiles(curFileFolder, "*.png")
+        Array.Sort(jpgFiles)
         TreeBusinessNode.Nodes.Clear()
         TreeBusinessNode.Text = ConfigurationManager.AppSettings("BusinessCurFolder").Replace("\", "")
         TreeBusinessNode.Tag = String.Empty
@@ -137,6 +138,7 @@ Partial Public Class frmMenu
 
         curFileFolder = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) + ConfigurationManager.AppSettings("PersonalCurFolder")
         jpgFiles = System.IO.Directory.GetFiles(curFileFolder, "*.png")
+        Array.Sort(jpgFiles)
         TreePersonNode.Nodes.Clear()
         TreePersonNode.Text = ConfigurationManager.AppSettings("PersonalCurFolder").Replace("\", "")
         TreePersonNode.Tag = String.Empty
@@ -148,6 +150,7 @@ Partial Public Class frmMenu
 
         curFileFolder = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) + ConfigurationManager.AppSettings("SilhouetteCurFolder")
         jpgFiles = System.IO.Directory.GetFiles(curFileFolder, "*.png")
+        Array.Sort(jpgFiles)
         TreeSilhouetteNode.Nodes.Clear()
         TreeSilhouetteNode.Text = ConfigurationManager.AppSettings("SilhouetteCurFolder").Replace("\", "")
         TreeSilhouetteNode.Tag = String.Empty

@@ -445,6 +445,7 @@ Partial Public Class frmMenu
 
         Dim dlg As New frmSaveFile
         If dlg.ShowDialog() <> DialogResult.OK Then
+            dlg.Dispose()
             Exit Sub
         End If
         ' The modified flag is cleared as soon as the dialog is confirmed, before anything is
@@ -453,6 +454,7 @@ Partial Public Class frmMenu
 
         Dim strDirectory As String = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location) & System.Configuration.ConfigurationManager.AppSettings("DataBaseCurFolder")
         Dim strFileName As String = dlg.txtFileName.Text & ".csv"
+        dlg.Dispose()
 
         ' Directory and name are joined directly, so the setting must also end with a separator.
         ' For example, "\data\" plus "card" gives "<exe folder>\data\card.csv".

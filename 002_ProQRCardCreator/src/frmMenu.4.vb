@@ -34,8 +34,10 @@ Partial Public Class frmMenu
         frmDeleteTemplate = New frmDeleteTemplate()
         ' ---確認画面　return OK以外の場合
         If frmDeleteTemplate.ShowDialog() <> DialogResult.OK Then
+            frmDeleteTemplate.Dispose()
             Exit Sub
         End If
+        frmDeleteTemplate.Dispose()
     End Sub
 
     '----------------------------------------------------------------------------------------------------
@@ -64,8 +66,10 @@ Partial Public Class frmMenu
         frmPrintTemplate = New frmPrintTemplate()
         ' ---確認画面　return OK以外の場合
         If frmPrintTemplate.ShowDialog() <> DialogResult.OK Then
+            frmPrintTemplate.Dispose()
             Exit Sub
         End If
+        frmPrintTemplate.Dispose()
     End Sub
 
 

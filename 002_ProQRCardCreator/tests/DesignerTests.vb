@@ -3,9 +3,14 @@ Public Class DesignerTests
     Inherits UiTest
 
     <Fact>
-    Public Sub TemplateTree_ShowsTheThreeFolders_AndChoosingATemplateLoadsItsLayout()
-        Dim f = OpenMenu("01_ピンク")
+    Public Sub TemplateTree_ShowsTheFoldersInOrder_OpensTheFirst_AndChoosingATemplateLoadsItsLayout()
+        Dim f As New frmMenu()
+        f.Show()
         Assert.Equal({"ビジネス", "パーソナル", "シルエット"}, f.treeTemplate.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+        Assert.Equal({"01_ブルー", "02_グレー"}, f.treeTemplate.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+        Assert.Equal("01_ブルー", f.treeTemplate.SelectedNode.Text)
+        f.treeTemplate.SelectedNode = f.treeTemplate.Nodes(1).Nodes(0)
+        Assert.Equal("01_ピンク", f.treeTemplate.SelectedNode.Text)
         Assert.Equal(New Size(455, 275), f.picPreview.Image.Size)
         Assert.Equal(Color.Red, f.Label1.ForeColor)
         Assert.False(f.picLogo.Visible)

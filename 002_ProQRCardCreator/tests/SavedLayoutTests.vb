@@ -13,17 +13,22 @@ Public Class SavedLayoutTests
     End Sub
 
     <Fact>
-    Public Sub SaveOpenAndDelete()
+    Public Sub SaveOpenAndDelete_TheProgramOutlivesTheDialogOfARefusedName()
         Dim f = OpenMenu()
         Dim saved = f.Label4.Location
         Steps(Function() Click(Shown(Of frmSaveFile)()?.btnOK),
               Function() Answer(DialogResult.OK),
-              Function()
+              Function() Click(Shown(Of frmSaveFile)()?.btnExit))
+        f.btnSaveFile.PerformClick()
+        Assert.Equal("ファイル名を入力してください。", Messages.Single())
+        ' The collector takes the dialog and its message box, as it would in a run.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Steps(Function()
                   Shown(Of frmSaveFile)().txtFileName.Text = "card1"
                   Return Click(Shown(Of frmSaveFile)().btnOK)
               End Function)
         f.btnSaveFile.PerformClick()
-        Assert.Equal("ファイル名を入力してください。", Messages.Single())
         Dim file = IO.Path.Combine(AppDir, "Data", "card1.csv")
         Assert.True(IO.File.Exists(file))
 

@@ -12,7 +12,6 @@ Public MustInherit Class UiTest
     Protected Shared ReadOnly AppDir As String = AppDomain.CurrentDomain.BaseDirectory
     Protected Const LicenceKey As String = "Software\ExampleVendor\ProQRCardCreator\License"
     Protected ReadOnly Messages As New List(Of String)
-    Private ReadOnly Seen As New List(Of Form)
 
     Shared Sub New()
         ' Mono keeps HKCU under $HOME/.mono/registry and fixes that folder on first use.
@@ -31,12 +30,13 @@ Public MustInherit Class UiTest
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        ' The program leaves its dialogs to the collector, and Mono's finalizer of a form still
-        ' reaches for its owner: they go first, while the owners are alive.
-        For Each f In Seen.Concat(Application.OpenForms.Cast(Of Form)()).ToList()
+        ' What the program left to the collector goes while its windows are still open, as in a
+        ' run; then the windows, and clsMain.Main's single-start mutex.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             f.Dispose()
         Next
-        ' clsMain.Main leaves its single-start mutex to the collector too.
         GC.Collect()
         GC.WaitForPendingFinalizers()
     End Sub
@@ -52,18 +52,13 @@ Public MustInherit Class UiTest
         t.Start()
     End Sub
 
-    Protected Function Shown(Of T As Form)() As T
-        Return Keep(Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible))
+    Protected Shared Function Shown(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
     End Function
 
     ''' <summary>Mono's own dialog window (font, file) while one is open.</summary>
-    Protected Function Dialog() As Form
-        Return Keep(Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm"))
-    End Function
-
-    Private Function Keep(Of T As Form)(f As T) As T
-        If f IsNot Nothing Then Seen.Add(f)
-        Return f
+    Protected Shared Function Dialog() As Form
+        Return Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
     End Function
 
     ''' <summary>Answers the open message box, keeping its text in Messages; False while none is open.</summary>
