@@ -54,14 +54,6 @@ namespace Alvovia.CnViewer
 			plHelp.Text = "ヘルプ";
 			plAngle.Text = "回転";
 
-			// 起動時のコマンドライン解析
-			if (SetCmdLineOpen(Environment.GetCommandLineArgs()))
-			{
-				// アプリケーション終了 (Mono fails when a form closes inside Load: it closes once the loop runs.)
-				BeginInvoke(new MethodInvoker(Close));
-				return;
-			}
-
 			if (!(stringTable.IsJapanease()))
 			{
 				this.Text = "Viewer";
@@ -102,6 +94,14 @@ namespace Alvovia.CnViewer
 				setting.SetControlString(plScale, null);
 				setting.SetControlString(plHelp, null);
 				setting.SetControlString(plAngle, null);
+			}
+
+			// 起動時のコマンドライン解析
+			if (SetCmdLineOpen(Environment.GetCommandLineArgs()))
+			{
+				// アプリケーション終了 (Mono fails when a form closes inside Load: it closes once the loop runs.)
+				BeginInvoke(new MethodInvoker(Close));
+				return;
 			}
 
 			// ツールバーの配置を行う
@@ -570,6 +570,9 @@ namespace Alvovia.CnViewer
 					tabControl.TabPages.Add(_tabPage);
 					tabControl.SelectedIndexChanged += new EventHandler(this.tabControl_SelectedIndexChanged);
 			
+					// Mono copies the form's menu when a child window is first maximized, so the menu is set for
+					// the open document before the child is shown.
+					MainmenuSetting();
 					ChildForm _childForm = new ChildForm();
 					_childForm.MdiParent = this;
 					_childForm.Tab = _tabPage;
@@ -748,6 +751,7 @@ namespace Alvovia.CnViewer
 
 		private void menuView_Click(object sender, System.EventArgs e)
 		{
+			sender = FormMenuItem(sender);
 			// トレーバーバー
 			if(sender == menuTreeView || sender == contextTreeView || sender == menuTreeViewEN || sender == contextTreeViewEN)
 			{
@@ -1056,6 +1060,7 @@ namespace Alvovia.CnViewer
 		#region ズームメニュー
 		internal void btScale_CheckedChanged(object sender, System.EventArgs e)
 		{
+			sender = FormMenuItem(sender);
 			ViewControl _viewControl = GetCurrentViewCtl();
 			if(_viewControl != null)
 			{

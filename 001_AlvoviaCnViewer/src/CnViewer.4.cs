@@ -292,6 +292,7 @@ namespace Alvovia.CnViewer
         /// </summary>
         internal void btnPage_Click(object sender, EventArgs e)
         {
+            sender = FormMenuItem(sender);
             // Every branch ends in SelectMovePage with ViewIndex + 1, converting the 0-based index
             // to the 1-based text that method expects.
             Pagekind view = GetCurrentViewCtl();
@@ -522,6 +523,7 @@ namespace Alvovia.CnViewer
         /// </summary>
         private void WindowMdi_Click(object sender, System.EventArgs e)
         {
+            sender = FormMenuItem(sender);
             if (sender == menuWindowCascade || sender == menuWindowCascadeEN)
                 LayoutMdi(MdiLayout.Cascade);
             else if (sender == menuWindowHorz || sender == menuWindowHorzEN)
@@ -625,11 +627,46 @@ namespace Alvovia.CnViewer
 		}
 
         /// <summary>
+        /// 子ウィンドウ最大化中のメニュー項目をフォームのメニュー項目に戻す
+        /// </summary>
+        /// <remarks>
+        /// While a child window is maximized Mono shows its own copy of the form's menu, made when the child is
+        /// first maximized: the copied items carry this form's handlers but are other objects, and keep the
+        /// enabled state they had then. A copied item is led back to the form's item with the same text under a
+        /// parent with the same text, and takes that item's enabled state; any other sender is returned as it is.
+        /// </remarks>
+        private object FormMenuItem(object sender)
+        {
+            MenuItem copy = sender as MenuItem;
+            MenuItem item = (copy == null) ? null : FindMenuItem(Menu, copy);
+            if (item == null)
+                return sender;
+            copy.Enabled = item.Enabled;
+            return item;
+        }
+
+        /// <summary>
+        /// 同じ名前の親の下にある同じ名前のメニュー項目を探す
+        /// </summary>
+        private MenuItem FindMenuItem(Menu parent, MenuItem copy)
+        {
+            foreach (MenuItem item in parent.MenuItems)
+            {
+                if (item.Text == copy.Text && (parent as MenuItem)?.Text == (copy.Parent as MenuItem)?.Text)
+                    return item;
+                MenuItem found = FindMenuItem(item, copy);
+                if (found != null)
+                    return found;
+            }
+            return null;
+        }
+
+        /// <summary>
         /// メニューのサイズを測定するためのイベント
         /// </summary>
         internal void MenuIcon_MeasureItem(object sender, MeasureItemEventArgs e)
         {
-            MenuItem menuItem = (MenuItem)sender;
+            MenuItem menuItem = (MenuItem)FormMenuItem(sender);
 
             MeasureItem(menuItem, e);
         }
@@ -639,6 +676,7 @@ namespace Alvovia.CnViewer
         /// </summary>
         internal void MenuIcon_DrawItem(object sender, DrawItemEventArgs e)
         {
+            sender = FormMenuItem(sender);
             MenuItem menuItem = (MenuItem)sender;
 
             if (sender == menuOpen || sender == menuOpenEN)
@@ -859,6 +897,7 @@ namespace Alvovia.CnViewer
         /// </summary>
 		private void tabPageMove_Click(object sender, System.EventArgs e)
 		{
+            sender = FormMenuItem(sender);
             StatusMsgClear();
 
             // With no tabs, SelectedIndex is -1 and indexing would fail, so the method returns
@@ -948,6 +987,7 @@ namespace Alvovia.CnViewer
         /// </summary>
         internal void menuSpread_Click(object sender, System.EventArgs e)
         {
+            sender = FormMenuItem(sender);
             Pagekind view = GetCurrentViewCtl();
             if (view == null) return;
 
@@ -1003,6 +1043,7 @@ namespace Alvovia.CnViewer
         /// </summary> 
         internal void menuAngle_Click(object sender, System.EventArgs e)
         {
+            sender = FormMenuItem(sender);
             if (sender == menuClockwise || sender == menuClockwiseEN)
             {
                 // Both rotate menus pass btnClockwise as the sender.

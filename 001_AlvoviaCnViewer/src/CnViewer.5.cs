@@ -180,6 +180,7 @@ namespace Alvovia.CnViewer
 		/// <param name="e"></param>
 		internal void menu_Select(object sender, System.EventArgs e)
 		{
+			sender = FormMenuItem(sender);
 			// The old hint is cleared first, so a sender that matches no branch leaves the status
 			// bar empty.
 			StatusMsgClear();
@@ -394,12 +395,11 @@ namespace Alvovia.CnViewer
 		{
 			// Sets which menus and buttons can be used, based on whether a document tab is open.
 			ViewControl ctl = GetCurrentViewCtl();
-			bool v = false;
+			bool v = (tabControl.TabCount > 0);
 			// ドキュメントが存在すれば
 			if (ctl != null)
 			{
 
-				v = true;
 				// プリンタボタンを有効にするかどうかは、ドキュメントが印刷できるかどうかで判定する。
 				// 印刷できない（情報提供書等）の場合は、プリントボタンを無効にする
 				btnPrint.Enabled = ctl.DocumentIO.AllowPrint;
