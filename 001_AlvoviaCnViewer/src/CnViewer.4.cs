@@ -799,7 +799,10 @@ namespace Alvovia.CnViewer
             else if (sender == menuTurn180degrees || sender == menuTurn180degreesEN)
                 DrawItem(menuItem, e, null);
 
-			StatusMsgClear();
+            // Mono raises an item's Select before it repaints the items, so only the hint of an item
+            // painted as no longer selected is cleared.
+            if ((e.State & DrawItemState.Selected) == 0 && sender == hintItem)
+                StatusMsgClear();
 		}
 
         /// <summary>

@@ -184,6 +184,7 @@ namespace Alvovia.CnViewer
 			// The old hint is cleared first, so a sender that matches no branch leaves the status
 			// bar empty.
 			StatusMsgClear();
+			hintItem = sender;
 			
 			// The hint table is loaded on first use and then kept.
 			if(this.statusMsg == null)

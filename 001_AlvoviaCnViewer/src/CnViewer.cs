@@ -264,6 +264,9 @@ namespace Alvovia.CnViewer
 
 		//設定ファイル
 		private ConfigurationSettings configSet = new ConfigurationSettings(Application.StartupPath + "\\Alvovia.CnViewer.exe.config");
+
+		//ステータスバーにヒントを出しているメニュー項目
+		private object hintItem;
 		#endregion
 
 		#region 起動オプション
