@@ -391,10 +391,9 @@ namespace Alvovia.CnViewer
             }
             set
             {
-                // The setter acts only when the tab control's selection differs from the stored
-                // tab. Repeated assignments of the same tab do not reselect windows or redo the
-                // layout.
-                if (tabControl.SelectedTab != currentTab)
+                // The setter acts only when the tab asked for differs from the stored tab. Repeated
+                // assignments of the same tab do not reselect windows or redo the layout.
+                if (value != currentTab)
                 {
                     currentTab = value;
                     // The selected tab is set after the field is updated, so the getter already
