@@ -465,6 +465,17 @@ namespace Alvovia.CnViewer
 				((CnViewer)this.MdiParent).CnViewer_Resize(sender, e);
 		}
 
+		/// <summary>
+		/// Mono activates a child window that is clicked (WM_NCLBUTTONDOWN on its frame, WM_PARENTNOTIFY from
+		/// its view) without raising the main window's MdiChildActivate, so the main window is told here.
+		/// </summary>
+		protected override void WndProc(ref Message m)
+		{
+			base.WndProc(ref m);
+			if ((m.Msg == 0xA1 || m.Msg == 0x210) && this.MdiParent != null && this.tab != null)
+				((CnViewer)this.MdiParent).CnViewer_MdiChildActivate(this, EventArgs.Empty);
+		}
+
 		protected override bool ProcessDialogKey(System.Windows.Forms.Keys keyData)
 		{
 			if (this.Controls.Count > 0)

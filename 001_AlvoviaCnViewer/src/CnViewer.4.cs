@@ -538,7 +538,7 @@ namespace Alvovia.CnViewer
         /// <remarks>
         /// 切り替えられたウインドウのタブを選択する
         /// </remarks>
-        private void CnViewer_MdiChildActivate(object sender, System.EventArgs e)
+        internal void CnViewer_MdiChildActivate(object sender, System.EventArgs e)
         {
             // The tab is set only when it differs, so activating a window and selecting a tab do
             // not keep triggering each other.
