@@ -66,7 +66,7 @@ namespace Alvovia.CxCommon.Control
 			this.ShowInTaskbar = false;
 			this.StartPosition = FormStartPosition.CenterParent;
 			this.Name = "AboutBox";
-			this.Text = "バージョン情報";
+			this.Text = new Alvovia.CxCommon.Util.StringTable().IsJapanease() ? "バージョン情報" : "About";
 			this.ResumeLayout(false);
 		}
 	}
