@@ -15,9 +15,7 @@ namespace Alvovia.CnViewer.Tests
 	{
 		public DialogTests()
 		{
-			viewer = new CnViewer();
-			viewer.Show();
-			Call("OpenDocument", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "sample.rsx"));
+			Start("sample.rsx");
 		}
 
 		private ViewControl View

@@ -17,13 +17,6 @@ namespace Alvovia.CnViewer.Tests
 	{
 		private readonly string[] pdfsBefore = Directory.GetFiles(PdfFolder(), "*.pdf");
 
-		internal void Open()
-		{
-			viewer = new CnViewer();
-			viewer.Show();
-			Call("OpenDocument", Data("sample.rsx"));
-		}
-
 		internal string[] PressPrint()
 		{
 			string[] state = { Get<Button>(viewer, "btnPrint").Enabled.ToString(), Get<MenuItem>(viewer, "menuPrintEN").Enabled.ToString() };
@@ -83,28 +76,18 @@ namespace Alvovia.CnViewer.Tests
 			return text.Count(c => c == '\f');
 		}
 
-		private static Control Find(Control parent, string text)
-		{
-			foreach (Control control in parent.Controls)
-			{
-				Control found = control.Text == text ? control : Find(control, text);
-				if (found != null) return found;
-			}
-			return null;
-		}
-
 		[Fact]
 		public void MenuPrint_PrintsTheRangeChosenInThePrintDialog_AndKeepsThePageShown()
 		{
-			Open();
+			Start("sample.rsx");
 			Call("btnPage_Click", Get<Button>(viewer, "btnNext"), EventArgs.Empty);
 			Answer("DialogForm", delegate(Form dialog)
 			{
-				((RadioButton)Find(dialog, "Pa&ges")).Checked = true;
-				TextBox[] range = Find(dialog, "Print range").Controls.OfType<TextBox>().ToArray();
+				Find<RadioButton>(dialog, "Pa&ges").Checked = true;
+				TextBox[] range = Find<Control>(dialog, "Print range").Controls.OfType<TextBox>().ToArray();
 				range[0].Text = "2";
 				range[1].Text = "3";
-				((Button)Find(dialog, "OK")).PerformClick();
+				Find<Button>(dialog, "OK").PerformClick();
 			});
 			Call("btnPrint_Click", Get<MenuItem>(viewer, "menuPrintEN"), EventArgs.Empty);
 
@@ -119,7 +102,7 @@ namespace Alvovia.CnViewer.Tests
 		[Fact]
 		public void ToolbarPrint_AfterPageSetUp_PrintsTheMarkedPagesWithoutADialog()
 		{
-			Open();
+			Start("sample.rsx");
 			Answer("PageSetUpEN", delegate(Form dialog)
 			{
 				Get<CheckedListBox>(dialog, "listPages").SetItemChecked(1, false);
@@ -165,8 +148,7 @@ namespace Alvovia.CnViewer.Tests
 		[Fact]
 		public void CommandLine_WithoutPrinterOrDocument_ShowsItsMessage_AndPrintsNothing()
 		{
-			viewer = new CnViewer();
-			viewer.Show();
+			Start();
 
 			Assert.Equal("印刷ジョブが開始できませんでした。", MessageOf("viewer.exe", "/pt", Data("sample.rsx")));
 			Assert.Equal("The document could not be opened.", MessageOf("viewer.exe", "/p"));
@@ -199,7 +181,7 @@ namespace Alvovia.CnViewer.Tests
 				{
 					Thread.CurrentThread.CurrentUICulture = new CultureInfo("en-US");
 					PrintTests test = new PrintTests();
-					test.Open();
+					test.Start("sample.rsx");
 					result = test.PressPrint();
 					test.Dispose();
 				}

@@ -47,6 +47,26 @@ namespace Alvovia.CnViewer.Tests
 			return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", file);
 		}
 
+		/// <summary>Starts the viewer as Main does and opens the given documents of the test data.</summary>
+		protected internal void Start(params string[] files)
+		{
+			viewer = new CnViewer();
+			viewer.Show();
+			foreach (string file in files)
+				Call("OpenDocument", Data(file));
+		}
+
+		/// <summary>The first control under parent of type T whose text is text.</summary>
+		protected static T Find<T>(Control parent, string text) where T : Control
+		{
+			foreach (Control control in parent.Controls)
+			{
+				T found = (control is T && control.Text == text) ? (T)control : Find<T>(control, text);
+				if (found != null) return found;
+			}
+			return null;
+		}
+
 		/// <summary>Answers the next modal dialog of type T once it is shown.</summary>
 		protected static void Answer<T>(Action<T> answer) where T : Form
 		{
