@@ -1,6 +1,7 @@
 using System;
 using System.Globalization;
 using System.IO;
+using System.Linq;
 using System.Reflection;
 using System.Threading;
 using System.Windows.Forms;
@@ -137,6 +138,37 @@ namespace Alvovia.CnViewer.Tests
 			Assert.True(View.DocumentIO.GetPageInfo(2).printOut);
 			Assert.Equal(16, Get<TreeView>("treeView").Nodes[0].Nodes[1].ImageIndex);
 			Assert.Equal(EmPrintMode.PrintFree, View.PrintMode);
+		}
+
+		/// <summary>The texts of the dialog's labels of the given names, once it is shown by the menu item; the dialog is then closed.</summary>
+		private string[] Shown<T>(string item, params string[] labels) where T : Form
+		{
+			string[] shown = null;
+			Answer<T>(delegate(T dialog)
+			{
+				shown = new[] { dialog.Text }.Concat(labels.Select(label => Get<Label>(dialog, typeof(T), label).Text)).ToArray();
+				dialog.DialogResult = DialogResult.OK;
+			});
+			Get<MenuItem>(item).PerformClick();
+			return shown;
+		}
+
+		[Fact]
+		public void About_ShowsProductVersionAndCopyright_UnderAnEnglishTitle()
+		{
+			Assert.Equal(new[] { "About", "Alvovia CnViewer", "Version 1.0.0.0", "Copyright © Alvovia" },
+				Shown<AboutBox>("menuVersionEN", "lblProduct", "lblVersion", "lblCopyright"));
+		}
+
+		[Fact]
+		public void DocumentProperties_ShowTheDocument_FromTheJapaneseFileMenu()
+		{
+			viewer.Dispose();
+			Thread.CurrentThread.CurrentUICulture = new CultureInfo("ja-JP");
+			Start("sample.rsx");
+
+			Assert.Equal(new[] { "ドキュメントのプロパティ", "Sample document", "3", "210 x 297 mm (縦)", "可" },
+				Shown<DocumentProperty>("menuProperty", "lblName", "lblPages", "lblPaper", "lblPrint"));
 		}
 	}
 }
