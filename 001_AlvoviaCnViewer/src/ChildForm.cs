@@ -595,8 +595,9 @@ namespace Alvovia.CnViewer
 			foreach(MenuItem mItem in collection)
 			{
 				// Items with no main-window counterpart get a plain object back, so the cast
-				// yields null and the loop recurses into their sub-items instead; separators have
-				// no sub-items and are left alone.
+				// yields null and only their sub-items are set. The loop recurses into the
+				// sub-items of every item, as page layout and rotation have counterparts of their
+				// own and so do their sub-items; separators have no sub-items.
 				MenuItem parent = this.GetParentMenuItem(mItem) as MenuItem;
 				if (parent != null)
 				{
@@ -605,10 +606,7 @@ namespace Alvovia.CnViewer
 					// main window.
 					mItem.Enabled = parent.Enabled;
 				}
-				else
-				{
-					this.SetMenuEnable(mItem.MenuItems);
-				}
+				this.SetMenuEnable(mItem.MenuItems);
 			}
 		}
 		private void contextOptionScale_Click(object sender, System.EventArgs e)

@@ -478,9 +478,11 @@ namespace Alvovia.CnViewer
 				else
 				{
 					_viewControl.ViewIndex = treeView.SelectedNode.Index;
+					tabControl.SelectedIndex = treeView.SelectedNode.Parent.Index;
 					
-					// Reapplies a fit mode (whole page, height or width) so that a page with a
-					// different size is fitted again. A custom scale is left as it is.
+					// Reapplies the selected document's fit mode (whole page, height or width) so
+					// that a page with a different size is fitted again. A custom scale is left as
+					// it is.
 					switch (GetCurrentViewCtl().ViewScaleMode)
 					{
 						case EmScaleMode.WholePage:
@@ -493,8 +495,6 @@ namespace Alvovia.CnViewer
 							btScale_CheckedChanged(btScaleWidth,null);
 							break;
 					}
-
-					tabControl.SelectedIndex = treeView.SelectedNode.Parent.Index;
 				}
 			}
 
@@ -812,6 +812,12 @@ namespace Alvovia.CnViewer
 			contextMain.Checked = plMain.Visible;
 			contextScale.Checked = plScale.Visible;
 			contextPage.Checked = plPage.Visible;
+			menuMainEN.Checked = plMain.Visible;
+			menuScaleEN.Checked = plScale.Visible;
+			menuPageEN.Checked = plPage.Visible;
+			contextMainEN.Checked = plMain.Visible;
+			contextScaleEN.Checked = plScale.Visible;
+			contextPageEN.Checked = plPage.Visible;
 		}
 
 		#region ファイルメニュー

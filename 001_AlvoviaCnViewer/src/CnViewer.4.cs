@@ -474,18 +474,21 @@ namespace Alvovia.CnViewer
             for (int i = 0; i < names.Length; i++)
             {
                 // 既に開いているドキュメントの場合はそのタブを選択
+                bool isOpen = false;
 
                 for (int index = 0; tabControl.TabPages.Count > index; index++)
                 {
                     // Tab pages are named by file path, so a dropped file that is already open
-                    // only selects its tab.
+                    // only selects its tab, and the next dropped file is taken.
                     if (names[i] == tabControl.TabPages[index].Name)
                     {
                         CurrentTab = tabControl.TabPages[index];
-                        return;
+                        isOpen = true;
+                        break;
                     }
                 }
-                OpenDocument(names[i]);
+                if (!isOpen)
+                    OpenDocument(names[i]);
             }
             MainmenuSetting();
 		}

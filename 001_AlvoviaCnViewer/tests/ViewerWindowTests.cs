@@ -41,6 +41,17 @@ namespace Alvovia.CnViewer.Tests
 		}
 
 		[Fact]
+		public void DroppingFiles_SelectsTheOpenOne_AndOpensTheOthers()
+		{
+			Click("menuCloseEN");
+			DataObject files = new DataObject(DataFormats.FileDrop, new[] { Data("sample.rsx"), Data("sample.rsi") });
+			Call("tabControl_DragDrop", Tabs, new DragEventArgs(files, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy));
+
+			Assert.Equal(new[] { "sample.rsx", "sample.rsi" }, Tabs.TabPages.Cast<TabPage>().Select(tab => tab.Text));
+			Assert.Equal(1, Tabs.SelectedIndex);
+		}
+
+		[Fact]
 		public void ATabActivatesItsWindow_AndAClickOnAWindowSelectsItsTab()
 		{
 			Click("menuWindowVertEN");
