@@ -96,6 +96,8 @@ Public Class clsMain
             End If
 
         End If
+        ' The named mutex lives as long as this object; it is kept until the program ends.
+        GC.KeepAlive(mutex)
 
     End Sub
 

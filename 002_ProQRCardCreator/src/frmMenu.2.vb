@@ -281,10 +281,9 @@ Partial Public Class frmMenu
         ' confirmation.
         bolModifyFlag = True
         ' A String Tag of Nothing or "" both compare equal to Nothing here, so the Else branch
-        ' runs. Replace strips every occurrence of the prefix, not just the leading one: Tag "ab"
-        ' with Text "ab12ab" gives "12".
+        ' runs. Only a leading prefix is stripped: Tag "ab" with Text "ab12ab" gives "12ab".
         If sender.tag <> Nothing Then
-            txtDispTitle.Text = sender.Text.Replace(sender.Tag, "")
+            txtDispTitle.Text = If(sender.Text.StartsWith(sender.Tag), sender.Text.Substring(sender.Tag.Length), sender.Text)
         Else
             txtDispTitle.Text = sender.Text
         End If
@@ -383,10 +382,10 @@ Partial Public Class frmMenu
                 ' Setting Text raises Common_TextChanged, but rdoText is unchecked at this point,
                 ' so the free text kept in txtQrCode.Tag is not overwritten and can be restored
                 ' later.
-                txtQrCode.Text = Label10.Text.Replace(Label10.Tag, "")
+                txtQrCode.Text = If(Label10.Text.StartsWith(Label10.Tag), Label10.Text.Substring(Label10.Tag.Length), Label10.Text)
                 txtQrCode.Enabled = False
             ElseIf rdoUrl.Checked = True Then
-                txtQrCode.Text = Label11.Text.Replace(Label11.Tag, "")
+                txtQrCode.Text = If(Label11.Text.StartsWith(Label11.Tag), Label11.Text.Substring(Label11.Tag.Length), Label11.Text)
                 txtQrCode.Enabled = False
             Else
                 txtQrCode.Text = txtQrCode.Tag

@@ -139,9 +139,11 @@ Partial Public Class frmMenu
             ' If the logo is not highlighted, the image goes to picOwner, even when nothing is
             ' selected. The path kept in Tag is what gets saved and reloaded.
             If picLogo.BackColor = SystemColors.Highlight Then
+                If picLogo.Image IsNot Nothing Then picLogo.Image.Dispose()
                 picLogo.Image = CType(Bitmap.FromFile(txtImagePath.Text), Bitmap)
                 picLogo.Tag = txtImagePath.Text
             Else
+                If picOwner.Image IsNot Nothing Then picOwner.Image.Dispose()
                 picOwner.Image = CType(Bitmap.FromFile(txtImagePath.Text), Bitmap)
                 picOwner.Tag = txtImagePath.Text
             End If
@@ -304,6 +306,7 @@ Partial Public Class frmMenu
                                 CType(hCtrl, PictureBox).Image = Nothing
                             Else
                                 If (File.Exists(CType(hCtrl, PictureBox).Tag)) Then
+                                    If CType(hCtrl, PictureBox).Image IsNot Nothing Then CType(hCtrl, PictureBox).Image.Dispose()
                                     CType(hCtrl, PictureBox).Image = CType(Bitmap.FromFile(CType(hCtrl, PictureBox).Tag), Bitmap)
                                 Else
                                     ' A missing file only raises a warning. The path stays in Tag
@@ -331,12 +334,14 @@ Partial Public Class frmMenu
                             End If
                             If CType(hCtrl, Panel).Text = "" Then
                                 CType(hCtrl, Panel).BackgroundImage = Nothing
+                                txtQrCode.Text = String.Empty
                             Else
                                 txtQrCode.Text = CType(hCtrl, Panel).Text
                             End If
 
-                            ' Transparent is never used as the bar colour; black takes its place.
-                            If Color.FromName(lvSearchItem.Items(i).SubItems(6).Text) <> Color.Transparent Then
+                            ' Transparent, or no colour at all, is never used as the bar colour;
+                            ' black takes its place.
+                            If Color.FromName(lvSearchItem.Items(i).SubItems(6).Text).A <> 0 Then
                                 bcCommon.BarColor = Color.FromName(lvSearchItem.Items(i).SubItems(6).Text)
                             Else
                                 bcCommon.BarColor = Color.Black
@@ -449,7 +454,7 @@ Partial Public Class frmMenu
             Exit Sub
         End If
         ' The modified flag is cleared as soon as the dialog is confirmed, before anything is
-        ' written.
+        ' written; a failed write sets it again.
         bolModifyFlag = False
 
         Dim strDirectory As String = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location) & System.Configuration.ConfigurationManager.AppSettings("DataBaseCurFolder")
@@ -471,7 +476,7 @@ Partial Public Class frmMenu
             strLine = String.Empty
             strLine += picPreview.Name & ","
             strLine += picPreview.Visible.ToString() & ","
-            strLine += picPreview.Tag.ToString() & ","
+            strLine += QuoteCsvField(picPreview.Tag.ToString()) & ","
             strLine += picPreview.Top.ToString() & ","
             strLine += picPreview.Left.ToString() & ","
             strLine += picPreview.Width.ToString() & ","
@@ -484,7 +489,7 @@ Partial Public Class frmMenu
             strLine = String.Empty
             strLine += picLogo.Name & ","
             strLine += picLogo.Visible.ToString() & ","
-            strLine += picLogo.Tag.ToString() & ","
+            strLine += QuoteCsvField(picLogo.Tag.ToString()) & ","
             strLine += picLogo.Top.ToString() & ","
             strLine += picLogo.Left.ToString() & ","
             strLine += picLogo.Width.ToString() & ","
@@ -495,7 +500,7 @@ Partial Public Class frmMenu
             strLine = String.Empty
             strLine += picOwner.Name & ","
             strLine += picOwner.Visible.ToString() & ","
-            strLine += picOwner.Tag.ToString() & ","
+            strLine += QuoteCsvField(picOwner.Tag.ToString()) & ","
             strLine += picOwner.Top.ToString() & ","
             strLine += picOwner.Left.ToString() & ","
             strLine += picOwner.Width.ToString() & ","
@@ -506,7 +511,7 @@ Partial Public Class frmMenu
             strLine = String.Empty
             strLine += pnlQrCode.Name & ","
             strLine += pnlQrCode.Visible.ToString() & ","
-            strLine += txtQrCode.Text.ToString() & ","
+            strLine += QuoteCsvField(txtQrCode.Text.ToString()) & ","
             strLine += pnlQrCode.Top.ToString() & ","
             strLine += pnlQrCode.Left.ToString() & ","
             strLine += pnlQrCode.Width.ToString() & ","
@@ -520,8 +525,8 @@ Partial Public Class frmMenu
                 strLine = String.Empty
                 strLine += lblDispArray(i).Name & ","
                 strLine += lblDispArray(i).Visible.ToString() & ","
-                strLine += lblDispArray(i).Text & ","
-                strLine += lblDispArray(i).Tag.ToString() & ","
+                strLine += QuoteCsvField(lblDispArray(i).Text) & ","
+                strLine += QuoteCsvField(lblDispArray(i).Tag.ToString()) & ","
                 strLine += lblDispArray(i).Font.Name.ToString() & ","
                 strLine += lblDispArray(i).Font.Size.ToString() & ","
                 strLine += lblDispArray(i).Font.Bold.ToString() & ","
@@ -540,13 +545,25 @@ Partial Public Class frmMenu
             Next
 
         Catch ex As Exception
-
+            ' A file that was not written whole is removed, and the layout stays unsaved.
+            writer.Close()
+            File.Delete(strFilePath)
+            bolModifyFlag = True
+            MessageBox.Show("保存に失敗しました。" + vbCrLf + ex.Message, "ガイドメッセージ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
             writer.Close()
         End Try
 
 
     End Sub
+
+    ''' <summary>
+    ''' Encloses a free-text field in quotes, doubling any quote in it, so that a comma in a text or
+    ''' path does not split the field when subReadTemplateCsvData reads it back.
+    ''' </summary>
+    Private Function QuoteCsvField(ByVal strField As String) As String
+        Return """" & strField.Replace("""", """""") & """"
+    End Function
 
 
     Private Sub btnDispSet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDispSet.Click

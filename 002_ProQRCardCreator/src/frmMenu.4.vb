@@ -111,7 +111,7 @@ Partial Public Class frmMenu
             cboLabel = colorCombo.Text
         End If
 
-        Dim labelFont As Font = New Font(cboLabel, colorCombo.Font.Size, FontStyle.Bold)
+        Dim labelFont As Font = New Font(colorCombo.Font, FontStyle.Bold)
         Dim labelColor As SolidBrush
         If e.Index > -1 Then
             labelColor = New SolidBrush(Color.FromName(CStr(CType(cmbQrColor.Items(e.Index), DictionaryEntry).Key)))

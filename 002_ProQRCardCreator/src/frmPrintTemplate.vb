@@ -150,8 +150,8 @@ Public Class frmPrintTemplate
         ' All ten positions must be assigned. Partial sheets are never printed.
         If count <> 10 Then
             MessageBox.Show("設定されていないカードがあります。印刷面を確認してください。", "ガイドメッセージ", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-        Else
-            Call sendPrintCoreports()
+        ElseIf sendPrintCoreports() = False Then
+            MessageBox.Show("印刷に失敗しました。", "ガイドメッセージ", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
     End Sub
 
@@ -227,7 +227,8 @@ Public Class frmPrintTemplate
                         Else
                             If IO.File.Exists(DirectCast(MyCnControl, PictureBox).Tag) Then
                                 ' The image file stays locked for as long as this Bitmap is in
-                                ' use.
+                                ' use, so the one it replaces is released first.
+                                If DirectCast(MyCnControl, PictureBox).Image IsNot Nothing Then DirectCast(MyCnControl, PictureBox).Image.Dispose()
                                 DirectCast(MyCnControl, PictureBox).Image = DirectCast(Drawing.Bitmap.FromFile(DirectCast(MyCnControl, PictureBox).Tag), Drawing.Bitmap)
                             Else
                                 MessageBox.Show("※下記の画像ファイルが見つかりませんでした。" + vbCrLf + DirectCast(MyCnControl, PictureBox).Tag, "ガイドメッセージ", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -252,13 +253,14 @@ Public Class frmPrintTemplate
 
                             If DirectCast(MyCnControl, Panel).Text = "" Then
                                 DirectCast(MyCnControl, Panel).BackgroundImage = Nothing
+                                txtQrCode.Text = String.Empty
                             Else
                                 txtQrCode.Text = DirectCast(MyCnControl, Panel).Text
                             End If
 
                             ' If the template gives no bar colour or gives Transparent, the bars
                             ' are drawn black.
-                            If Color.FromName(lvSearchItem.Items(iRow).SubItems(6).Text) <> Color.Transparent Then
+                            If Color.FromName(lvSearchItem.Items(iRow).SubItems(6).Text).A <> 0 Then
                                 bcCommon.BarColor = Color.FromName(lvSearchItem.Items(iRow).SubItems(6).Text)
                             Else
                                 bcCommon.BarColor = Color.Black
@@ -415,8 +417,8 @@ Public Class frmPrintTemplate
 
     ''' <summary>
     ''' Writes all ten cards into one compressed .rsi file under PreviewFiles and then opens it in
-    ''' the viewer. Returns True only when PrintOut completed. Any exception returns False with no
-    ''' message. The file name changes by the minute, so two runs in the same minute use the same
+    ''' the viewer. Returns True only when PrintOut completed. Any exception returns False, and
+    ''' btnPreview_Click tells the user. The file name changes by the minute, so two runs in the same minute use the same
     ''' name.
     ''' </summary>
     Private Function sendPrintCoreports() As Boolean

@@ -141,6 +141,11 @@ Public Class DesignerTests
         Assert.Contains(Enumerable.Range(0, shot.Width).Select(Function(x) shot.GetPixel(x, shot.Height \ 3).ToArgb()), Function(c) c = Color.Red.ToArgb())
         f.btnNorQr.PerformClick()
         Assert.False(f.pnlQrCode.Visible)
+        ' With its prefix cleared, the whole e-mail label is the address.
+        Press(f.Label10)
+        f.txtLabelTitle.Text = ""
+        Raise(f.rdoEmail, "OnClick", EventArgs.Empty)
+        Assert.Equal("taro@example.com", f.txtQrCode.Text)
     End Sub
 
     <Fact>

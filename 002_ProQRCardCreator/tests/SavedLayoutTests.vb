@@ -24,6 +24,9 @@ Public Class SavedLayoutTests
         ' The collector takes the dialog and its message box, as it would in a run.
         GC.Collect()
         GC.WaitForPendingFinalizers()
+        ' A pasted comma is kept in its field.
+        Press(f.Label7)
+        f.txtDispTitle.Text = "1-1, Chiyoda"
         Steps(Function()
                   Shown(Of frmSaveFile)().txtFileName.Text = "card1"
                   Return Click(Shown(Of frmSaveFile)().btnOK)
@@ -42,11 +45,32 @@ Public Class SavedLayoutTests
         f.btnOpenFile.PerformClick()
         Assert.Equal("card1", listed)
         Assert.Equal(saved, f.Label4.Location)
+        Assert.Equal("(住所)1-1, Chiyoda", f.Label7.Text)
 
         Steps(Function() Click(Shown(Of frmDeleteTemplate)()?.btnOK), Function() Answer(DialogResult.Yes))
         f.btnFileDelete.PerformClick()
         Assert.Equal("保存ファイル「card1」を削除します。よろしいですか？", Messages(1))
         Assert.False(IO.File.Exists(file))
+    End Sub
+
+    <Fact>
+    Public Sub Save_AFailedWriteIsReported_LeavesNoFile_AndTheChangesStayUnsaved()
+        Dim f = OpenMenu()
+        Press(f.Label3)
+        f.picLogo.Tag = Nothing
+        Steps(Function()
+                  Dim dlg = Shown(Of frmSaveFile)()
+                  If dlg Is Nothing Then Return False
+                  dlg.txtFileName.Text = "card1"
+                  Return Click(dlg.btnOK)
+              End Function,
+              Function() Answer(DialogResult.OK),
+              Function() Answer(DialogResult.Yes))
+        f.btnSaveFile.PerformClick()
+        Assert.StartsWith("保存に失敗しました。", Messages.Single())
+        Assert.False(IO.File.Exists(IO.Path.Combine(AppDir, "Data", "card1.csv")))
+        f.Close()
+        Assert.Equal("処理中のデータが破棄されます。よろしいですか？", Messages(1))
     End Sub
 
     <Fact>

@@ -12,6 +12,7 @@ Public MustInherit Class UiTest
     Protected Shared ReadOnly AppDir As String = AppDomain.CurrentDomain.BaseDirectory
     Protected Const LicenceKey As String = "Software\ExampleVendor\ProQRCardCreator\License"
     Protected ReadOnly Messages As New List(Of String)
+    Private Shared ReadOnly Pending As New List(Of Timer)
 
     Shared Sub New()
         ' Mono keeps HKCU under $HOME/.mono/registry and fixes that folder on first use.
@@ -31,7 +32,10 @@ Public MustInherit Class UiTest
 
     Public Sub Dispose() Implements IDisposable.Dispose
         ' What the program left to the collector goes while its windows are still open, as in a
-        ' run; then the windows, and clsMain.Main's single-start mutex.
+        ' run; then the windows, and clsMain.Main's single-start mutex. Steps that a failed test left
+        ' waiting are dropped, so that they answer no window of the next test.
+        Pending.ForEach(Sub(t) t.Dispose())
+        Pending.Clear()
         GC.Collect()
         GC.WaitForPendingFinalizers()
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
@@ -45,6 +49,7 @@ Public MustInherit Class UiTest
     Protected Shared Sub Steps(ParamArray acts() As Func(Of Boolean))
         Dim i = 0
         Dim t As New Timer With {.Interval = 100}
+        Pending.Add(t)
         AddHandler t.Tick, Sub()
                                If i < acts.Length AndAlso acts(i)() Then i += 1
                                If i = acts.Length Then t.Dispose()
