@@ -469,8 +469,9 @@ Partial Public Class frmMenu
         End If
 
         ' Passing False overwrites any existing file with the same name.
-        Dim writer As New IO.StreamWriter(strFilePath, False, System.Text.Encoding.GetEncoding("shift_jis"))
+        Dim writer As IO.StreamWriter = Nothing
         Try
+            writer = New IO.StreamWriter(strFilePath, False, System.Text.Encoding.GetEncoding("shift_jis"))
             ' The row layouts here must match the column indexes read in subReadTemplateCsvData.
             Dim strLine As String = String.Empty
             strLine = String.Empty
@@ -545,13 +546,16 @@ Partial Public Class frmMenu
             Next
 
         Catch ex As Exception
-            ' A file that was not written whole is removed, and the layout stays unsaved.
-            writer.Close()
-            File.Delete(strFilePath)
+            ' A file that could not be opened, or was not written whole, is not kept, and the
+            ' layout stays unsaved.
+            If writer IsNot Nothing Then
+                writer.Close()
+                File.Delete(strFilePath)
+            End If
             bolModifyFlag = True
             MessageBox.Show("保存に失敗しました。" + vbCrLf + ex.Message, "ガイドメッセージ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
-            writer.Close()
+            If writer IsNot Nothing Then writer.Close()
         End Try
 
 

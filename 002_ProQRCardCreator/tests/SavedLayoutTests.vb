@@ -54,23 +54,27 @@ Public Class SavedLayoutTests
     End Sub
 
     <Fact>
-    Public Sub Save_AFailedWriteIsReported_LeavesNoFile_AndTheChangesStayUnsaved()
+    Public Sub Save_AFailedOpenOrWriteIsReported_LeavesNoFile_AndTheChangesStayUnsaved()
         Dim f = OpenMenu()
         Press(f.Label3)
-        f.picLogo.Tag = Nothing
-        Steps(Function()
-                  Dim dlg = Shown(Of frmSaveFile)()
-                  If dlg Is Nothing Then Return False
-                  dlg.txtFileName.Text = "card1"
-                  Return Click(dlg.btnOK)
-              End Function,
-              Function() Answer(DialogResult.OK),
-              Function() Answer(DialogResult.Yes))
-        f.btnSaveFile.PerformClick()
-        Assert.StartsWith("保存に失敗しました。", Messages.Single())
-        Assert.False(IO.File.Exists(IO.Path.Combine(AppDir, "Data", "card1.csv")))
+        ' A name that names a folder that is not there, then an item whose field cannot be written.
+        For Each name In {"2024/12", "card1"}
+            If name = "card1" Then f.picLogo.Tag = Nothing
+            Steps(Function()
+                      Dim dlg = Shown(Of frmSaveFile)()
+                      If dlg Is Nothing Then Return False
+                      dlg.txtFileName.Text = name
+                      Return Click(dlg.btnOK)
+                  End Function,
+                  Function() Answer(DialogResult.OK))
+            f.btnSaveFile.PerformClick()
+            Assert.StartsWith("保存に失敗しました。", Messages.Last())
+        Next
+        Assert.Equal(2, Messages.Count)
+        Assert.Empty(IO.Directory.GetFiles(IO.Path.Combine(AppDir, "Data"), "*.csv", IO.SearchOption.AllDirectories))
+        Steps(Function() Answer(DialogResult.Yes))
         f.Close()
-        Assert.Equal("処理中のデータが破棄されます。よろしいですか？", Messages(1))
+        Assert.Equal("処理中のデータが破棄されます。よろしいですか？", Messages(2))
     End Sub
 
     <Fact>
