@@ -418,8 +418,8 @@ Public Class frmPrintTemplate
     ''' <summary>
     ''' Writes all ten cards into one compressed .rsi file under PreviewFiles and then opens it in
     ''' the viewer. Returns True only when PrintOut completed. Any exception returns False, and
-    ''' btnPreview_Click tells the user. The file name changes by the minute, so two runs in the same minute use the same
-    ''' name.
+    ''' btnPreview_Click tells the user. The file name changes by the minute, so two runs in the
+    ''' same minute use the same name.
     ''' </summary>
     Private Function sendPrintCoreports() As Boolean
         Try
