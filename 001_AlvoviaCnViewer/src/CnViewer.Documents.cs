@@ -411,13 +411,13 @@ namespace Alvovia.CnViewer
 		{
 			if(tabControl.SelectedIndex > -1)
 			{
-				string scaleParcentage = cmbScale.Text;
-				if(scaleParcentage.IndexOf("%") >= 0)
+				string scalePercentage = cmbScale.Text;
+				if(scalePercentage.IndexOf("%") >= 0)
 				{
-					scaleParcentage = scaleParcentage.Substring(0, scaleParcentage.IndexOf("%"));
+					scalePercentage = scalePercentage.Substring(0, scalePercentage.IndexOf("%"));
 					// Only text that contains "%" is applied. The digits before it must parse as
 					// an integer, or Convert.ToInt32 throws.
-					GetCurrentViewCtl().SetScale(Convert.ToInt32(scaleParcentage));
+					GetCurrentViewCtl().SetScale(Convert.ToInt32(scalePercentage));
 				}
 			}
 		}
@@ -436,9 +436,9 @@ namespace Alvovia.CnViewer
 		{
 			this.Cursor = Cursors.WaitCursor;
 
-			// Only page nodes are handled: the printable image and the non-printable image 16 set
+			// Only page nodes are handled: the printable image and the non-printable image set
 			// by page setup. Document root nodes use images 13/14 and are skipped.
-			if(treeView.SelectedNode.ImageIndex == DOCUMENT_IMAGE_PRINT_OK || treeView.SelectedNode.ImageIndex == 16)
+			if(treeView.SelectedNode.ImageIndex == DOCUMENT_IMAGE_PRINT_OK || treeView.SelectedNode.ImageIndex == DOCUMENT_IMAGE_PRINT_NO)
 			{
 				// Tree roots, tabs and MdiChildren share one index per document. OpenDocument adds
 				// all three together and btnClose_Click removes them by the same index.
@@ -605,8 +605,7 @@ namespace Alvovia.CnViewer
 					// すべてのコマンド引数のあとで動作させる
 					if(option_tu)
 					{
-						EventArgs e = new EventArgs();
-						menuSpread_Click(menuTwoPages, e);
+						menuSpread_Click(menuTwoPages, new EventArgs());
 					}
 
 					SetPrintScale();
@@ -649,7 +648,7 @@ namespace Alvovia.CnViewer
 				{
 					// The paper details come from the first page entry of the object at the page's
 					// endIndex. Any failure here falls back to blank status fields.
-					PageInfo pageInfo = (PageInfo)_viewControl.DocumentIO.GetPageInfo(_viewControl.ViewIndex);
+					PageInfo pageInfo = _viewControl.DocumentIO.GetPageInfo(_viewControl.ViewIndex);
 					CxFedObject fObj = (CxFedObject)_viewControl.DocumentIO[pageInfo.endIndex];
 					StringBuilder sB = new StringBuilder();
 					if(stringTable.IsJapanease())
@@ -700,7 +699,7 @@ namespace Alvovia.CnViewer
 		#region パブリックインタフェース
 		internal void UpdatePageInfo()
 		{
-			UpdateBottonEnable();
+			UpdateButtonEnable();
 			UpdateTextPostion();
 			SetStatusBar();
 		}
@@ -934,8 +933,7 @@ namespace Alvovia.CnViewer
 						printDialog1.AllowSomePages = true;
 						printDialog1.AllowCurrentPage = true;
 						
-						PrintDocument _printDocument = this.printDocument;
-						printDialog1.Document = _printDocument;
+						printDialog1.Document = this.printDocument;
 						printDialog1.Document.PrinterSettings.MaximumPage = _viewControl.DocumentIO.AllPages;
 						printDialog1.Document.PrinterSettings.MinimumPage = 1;
 						// The dialog opens with all pages selected, from 1 to the document's page
@@ -956,7 +954,6 @@ namespace Alvovia.CnViewer
 								_viewControl.FromPage = printDialog1.PrinterSettings.FromPage ;
 								_viewControl.ToPage = printDialog1.PrinterSettings.ToPage ;
 							}
-							this.printDocument = _printDocument;
 							// The chosen PrintDocument is shared by every open view, not only the
 							// current one.
 							foreach(Form _form in this.MdiChildren)
@@ -1032,9 +1029,9 @@ namespace Alvovia.CnViewer
 					int tabIndex = tabControl.SelectedIndex;
 					for(int i =0 ; i < treeView.Nodes[tabIndex].Nodes.Count; i++)
 					{
-						// Image 16 marks pages that are excluded from printing.
+						// DOCUMENT_IMAGE_PRINT_NO marks pages that are excluded from printing.
 						// treeView_AfterSelect accepts both images.
-						int imageIndex = _viewControl.DocumentIO.GetPageInfo(i).printOut ? DOCUMENT_IMAGE_PRINT_OK : 16;
+						int imageIndex = _viewControl.DocumentIO.GetPageInfo(i).printOut ? DOCUMENT_IMAGE_PRINT_OK : DOCUMENT_IMAGE_PRINT_NO;
 						treeView.Nodes[tabIndex].Nodes[i].ImageIndex = imageIndex;
 						treeView.Nodes[tabIndex].Nodes[i].SelectedImageIndex = imageIndex;
 					}

@@ -40,32 +40,32 @@ namespace Alvovia.CnViewer
 		/// <param name="e"></param>
 		private void btnClockwise_Click(object sender, System.EventArgs e)
 		{
-			ViewControl currentMdiChild = GetCurrentViewCtl();
-			if (currentMdiChild != null)
+			ViewControl view = GetCurrentViewCtl();
+			if (view != null)
 			{
 				// Any rotation drops the named fit mode, so later resizes keep the scale instead
 				// of refitting to height, width or the whole page.
-				currentMdiChild.ViewScaleMode = EmScaleMode.Custom;
+				view.ViewScaleMode = EmScaleMode.Custom;
 				// In two-page view the angle goes through SetAngle and the spread layout is then
 				// rebuilt through the two-pages menu handler; in single-page view the Angle
 				// property is set directly.
-				if (currentMdiChild.PageDisplay == EmPageDisplay.Spread)
+				if (view.PageDisplay == EmPageDisplay.Spread)
 				{
 					// Clockwise steps through the four angles: none to 90, 90 to 180, 180 to 270,
 					// and 270 back to none. Any other angle value leaves the angle unchanged.
-					switch (currentMdiChild.Angle)
+					switch (view.Angle)
 					{
 						case EmAngle.AngleNone:
-							currentMdiChild.SetAngle(EmAngle.Angle90);
+							view.SetAngle(EmAngle.Angle90);
 							break;
 						case EmAngle.Angle90:
-							currentMdiChild.SetAngle(EmAngle.Angle180);
+							view.SetAngle(EmAngle.Angle180);
 							break;
 						case EmAngle.Angle180:
-							currentMdiChild.SetAngle(EmAngle.Angle270);
+							view.SetAngle(EmAngle.Angle270);
 							break;
 						case EmAngle.Angle270:
-							currentMdiChild.SetAngle(EmAngle.AngleNone);
+							view.SetAngle(EmAngle.AngleNone);
 							break;
 					}
 					// Rebuilds the two-page layout for the new angle by running the same handler
@@ -74,19 +74,19 @@ namespace Alvovia.CnViewer
 				}
 				else
 				{
-					switch (currentMdiChild.Angle)
+					switch (view.Angle)
 					{
 						case EmAngle.AngleNone:
-							currentMdiChild.Angle = EmAngle.Angle90;
+							view.Angle = EmAngle.Angle90;
 							break;
 						case EmAngle.Angle90:
-							currentMdiChild.Angle = EmAngle.Angle180;
+							view.Angle = EmAngle.Angle180;
 							break;
 						case EmAngle.Angle180:
-							currentMdiChild.Angle = EmAngle.Angle270;
+							view.Angle = EmAngle.Angle270;
 							break;
 						case EmAngle.Angle270:
-							currentMdiChild.Angle = EmAngle.AngleNone;
+							view.Angle = EmAngle.AngleNone;
 							break;
 					}
 				}
@@ -104,29 +104,29 @@ namespace Alvovia.CnViewer
 		/// <param name="e"></param>
 		private void btnCounterclockwise_Click(object sender, System.EventArgs e)
 		{
-			ViewControl currentMdiChild = GetCurrentViewCtl();
-			if (currentMdiChild != null)
+			ViewControl view = GetCurrentViewCtl();
+			if (view != null)
 			{
 				// Any rotation drops the named fit mode, so later resizes keep the scale instead
 				// of refitting.
-				currentMdiChild.ViewScaleMode = EmScaleMode.Custom;
-				if (currentMdiChild.PageDisplay == EmPageDisplay.Spread)
+				view.ViewScaleMode = EmScaleMode.Custom;
+				if (view.PageDisplay == EmPageDisplay.Spread)
 				{
 					// Counterclockwise is the reverse cycle: none to 270, 270 to 180, 180 to 90,
 					// 90 back to none.
-					switch (currentMdiChild.Angle)
+					switch (view.Angle)
 					{
 						case EmAngle.AngleNone:
-							currentMdiChild.SetAngle(EmAngle.Angle270);
+							view.SetAngle(EmAngle.Angle270);
 							break;
 						case EmAngle.Angle90:
-							currentMdiChild.SetAngle(EmAngle.AngleNone);
+							view.SetAngle(EmAngle.AngleNone);
 							break;
 						case EmAngle.Angle180:
-							currentMdiChild.SetAngle(EmAngle.Angle90);
+							view.SetAngle(EmAngle.Angle90);
 							break;
 						case EmAngle.Angle270:
-							currentMdiChild.SetAngle(EmAngle.Angle180);
+							view.SetAngle(EmAngle.Angle180);
 							break;
 					}
 					// Rebuilds the two-page layout for the new angle through the two-pages menu
@@ -135,19 +135,19 @@ namespace Alvovia.CnViewer
 				}
 				else
 				{
-					switch (currentMdiChild.Angle)
+					switch (view.Angle)
 					{
 						case EmAngle.AngleNone:
-							currentMdiChild.Angle = EmAngle.Angle270;
+							view.Angle = EmAngle.Angle270;
 							break;
 						case EmAngle.Angle90:
-							currentMdiChild.Angle = EmAngle.AngleNone;
+							view.Angle = EmAngle.AngleNone;
 							break;
 						case EmAngle.Angle180:
-							currentMdiChild.Angle = EmAngle.Angle90;
+							view.Angle = EmAngle.Angle90;
 							break;
 						case EmAngle.Angle270:
-							currentMdiChild.Angle = EmAngle.Angle180;
+							view.Angle = EmAngle.Angle180;
 							break;
 					}
 				}
@@ -156,7 +156,7 @@ namespace Alvovia.CnViewer
 
 				// Returns focus to the view after the button press. The clockwise handler does not
 				// do this.
-				currentMdiChild.Focus();
+				view.Focus();
 
 			}
 		}
@@ -195,183 +195,183 @@ namespace Alvovia.CnViewer
 			// member name, so renaming an enum member changes the key it looks up.
 			if (sender == this.menuOpen || sender == this.btnOpen || sender == this.menuOpenEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuFileOpen.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuFileOpen.ToString());
 				return;
 			}
 			if (sender == this.menuClose || sender == this.btnClose || sender == this.menuCloseEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuFileClose.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuFileClose.ToString());
 				return;
 			}
 			if (sender == this.menuPrint || sender == this.btnPrint || sender == this.menuPrintEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuFilePrint.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuFilePrint.ToString());
 				return;
 			}
 			if (sender == this.menuPageSetUp || sender == this.btnPageSetUp || sender == this.menuPageSetUpEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuFilePageSetUp.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuFilePageSetUp.ToString());
 				return;
 			}
 			if (sender == this.menuViewerEnd || sender  == this.menuViewerEndEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuFileViewerEnd.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuFileViewerEnd.ToString());
 				return;
 			}
 			if (sender == this.menuMain || sender == this.contextMain || sender == this.menuMainEN || sender == this.contextMainEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuFileViewMainBar.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuFileViewMainBar.ToString());
 				return;
 			}
 			if (sender == this.menuScale || sender == this.contextScale || sender == this.menuScaleEN || sender == this.contextScaleEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuFileViewScaleBar.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuFileViewScaleBar.ToString());
 				return;
 			}
 			if (sender == this.menuPage || sender == this.contextPage || sender == this.menuPageEN || sender == this.contextPageEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuFileViewPageBar.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuFileViewPageBar.ToString());
 				return;
 			}
 			if (sender == this.menuTreeView || sender == this.contextTreeView || sender == this.menuTreeViewEN || sender == this.contextTreeViewEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuFileViewTreeView.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuFileViewTreeView.ToString());
 				return;
 			}
 			if (sender == this.menuStatusBar || sender == this.contextStatusBar || sender == this.menuStatusBarEN || sender == this.contextStatusBarEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuFileViewStatusBar.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuFileViewStatusBar.ToString());
 				return;
 			}
 
 			// The page-number text box shares the page-select hint.
 			if (sender == this.menuSelect || sender == this.txtPostion || sender == this.menuSelectEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuPageSelect.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuPageSelect.ToString());
 				return;
 			}
 			if (sender == this.menuFirst || sender == this.btnTop || sender == this.menuFirstEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuPageFirst.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuPageFirst.ToString());
 				return;
 			}
 			if (sender == this.menuPrev || sender == this.btnPrev || sender == this.menuPrevEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuPagePrev.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuPagePrev.ToString());
 				return;
 			}
 			if (sender == this.menuNext || sender == this.btnNext || sender == this.menuNextEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuPageNext.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuPageNext.ToString());
 				return;
 			}
 			if (sender == this.menuLast || sender == this.btnLast || sender == this.menuLastEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuPageLast.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuPageLast.ToString());
 				return;
 			}
 			if (sender == this.menuOption || sender == this.menuOptionEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuOption.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuOption.ToString());
 				return;
 			}
 
 			if (sender == this.menuAllClose || sender == this.menuAllCloseEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuWindowAllClose.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuWindowAllClose.ToString());
 				return;
 			}
 			if (sender == this.menuPrevTab || sender == this.menuPrevTabEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuWindowPrevTab.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuWindowPrevTab.ToString());
 				return;
 			}
 			if (sender == this.menuNextTab || sender == this.menuNextTabEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuWindowNextTab.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuWindowNextTab.ToString());
 				return;
 			}
 			if (sender == this.menuWindowCascade || sender == this.menuWindowCascadeEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuWindowCascade.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuWindowCascade.ToString());
 				return;
 			}		
 			if (sender == this.menuWindowHorz || sender == this.menuWindowHorzEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuWindowHorz.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuWindowHorz.ToString());
 				return;
 			}
 			if (sender == this.menuWindowVert || sender == this.menuWindowVertEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuWindowVert.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuWindowVert.ToString());
 				return;
 			}
 			if (sender == this.menuVersion || sender == this.menuVersionEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuHelpVersion.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuHelpVersion.ToString());
 				return;
 			}
 
 			// The scale combo box shares the hint of the scale-value menu items.
 			if (sender == this.cmbScale || sender == this.menuOptionScale || sender == this.menuOptionScaleEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.ScaleValue.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.ScaleValue.ToString());
 				return;
 			}
 			if (sender == this.btScaleHeight || sender == this.menuScaleHeight || sender == this.menuScaleHeightEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.ScaleHeight.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.ScaleHeight.ToString());
 				return;
 			}
 			if (sender == this.btScaleWidth || sender == this.menuScaleWidth || sender == this.menuScaleWidthEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.ScaleWidth.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.ScaleWidth.ToString());
 				return;
 			}
 			if (sender == this.btScaleWhole || sender == this.menuScaleWhole || sender == this.menuScaleWholeEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.ScaleWhole.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.ScaleWhole.ToString());
 				return;
 			}
 			if(sender == this.btnSearch || sender == this.menuSearch || sender == this.menuSearchEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.MenuSearch.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.MenuSearch.ToString());
 				return;
 			}
 
 			if (sender == this.btnClockwise || sender == this.menuClockwise || sender == this.menuClockwiseEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.Clockwise.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.Clockwise.ToString());
 				return;
 			}
 			if (sender == this.btnCounterclockwise || sender == this.menuCounterclockwise || sender == this.menuCounterclockwiseEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.Counterclockwise.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.Counterclockwise.ToString());
 				return;
 			}
 			if (sender == this.menuTurn180degrees || sender == this.menuTurn180degreesEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.Turn180degrees.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.Turn180degrees.ToString());
 				return;
 			}
 			if (sender == this.menuSinglePage || sender == this.menuSinglePageEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.SinglePage.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.SinglePage.ToString());
 				return;
 			}
 			if (sender == this.menuTwoPages || sender == this.menuTwoPagesEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.TwoPages.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.TwoPages.ToString());
 				return;
 			}
 			if (sender == this.menuPageDisplay || sender == this.menuPageDisplayEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.PageDisplay.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.PageDisplay.ToString());
 				return;
 			}
 			if (sender == this.menuRotateView || sender == this.menuRotateViewEN)
 			{
-				statusMessage.Text = statusMsg.GetString(STATUS_MASSAGE_VIEW + EmSelectBotton.ViewAngle.ToString());
+				statusMessage.Text = statusMsg.GetString(STATUS_MESSAGE_VIEW + EmSelectBotton.ViewAngle.ToString());
 				return;
 			}
 
@@ -396,7 +396,7 @@ namespace Alvovia.CnViewer
 		{
 			// Sets which menus and buttons can be used, based on whether a document tab is open.
 			ViewControl ctl = GetCurrentViewCtl();
-			bool v = (tabControl.TabCount > 0);
+			bool hasDocument = (tabControl.TabCount > 0);
 			// ドキュメントが存在すれば
 			if (ctl != null)
 			{
@@ -416,22 +416,22 @@ namespace Alvovia.CnViewer
 			}
 			// ドキュメントが存在していなければ、ファイル以外のメニュー＆ボタンは、選択無しに設定する
 			// ファイル
-			Menu.MenuItems[0].MenuItems[1].Visible = v;			// 閉じるメニュー表示
-			Menu.MenuItems[0].MenuItems[2].Visible = v;			// ページ設定メニュー表示
-			Menu.MenuItems[0].MenuItems[3].Visible = v;			// プリントビューメニュー表示
-			Menu.MenuItems[0].MenuItems[4].Visible = v;			// プリントメニュー表示
-			Menu.MenuItems[0].MenuItems[5].Visible = v;			// 全て閉じるメニュー表示
-			Menu.MenuItems[0].MenuItems[6].Visible = v;			// 終了メニュー
+			Menu.MenuItems[0].MenuItems[1].Visible = hasDocument;			// 閉じるメニュー表示
+			Menu.MenuItems[0].MenuItems[2].Visible = hasDocument;			// ページ設定メニュー表示
+			Menu.MenuItems[0].MenuItems[3].Visible = hasDocument;			// プリントビューメニュー表示
+			Menu.MenuItems[0].MenuItems[4].Visible = hasDocument;			// プリントメニュー表示
+			Menu.MenuItems[0].MenuItems[5].Visible = hasDocument;			// 全て閉じるメニュー表示
+			Menu.MenuItems[0].MenuItems[6].Visible = hasDocument;			// 終了メニュー
 		
 			// 表示
-			Menu.MenuItems[1].Visible = v;					// オプションメニュー表示
+			Menu.MenuItems[1].Visible = hasDocument;					// オプションメニュー表示
 
 			// ページ操作
-			Menu.MenuItems[2].MenuItems[0].Visible = v;			// 先頭ページ
-			Menu.MenuItems[2].MenuItems[1].Visible = v;			// 前のページ
-			Menu.MenuItems[2].MenuItems[2].Visible = v;			// 次のページ
-			Menu.MenuItems[2].MenuItems[3].Visible = v;			// 最終ページ
-			Menu.MenuItems[2].MenuItems[4].Visible = v;			// ページ選択
+			Menu.MenuItems[2].MenuItems[0].Visible = hasDocument;			// 先頭ページ
+			Menu.MenuItems[2].MenuItems[1].Visible = hasDocument;			// 前のページ
+			Menu.MenuItems[2].MenuItems[2].Visible = hasDocument;			// 次のページ
+			Menu.MenuItems[2].MenuItems[3].Visible = hasDocument;			// 最終ページ
+			Menu.MenuItems[2].MenuItems[4].Visible = hasDocument;			// ページ選択
 
 			// These separators and the page-display and view-rotation menus are always hidden,
 			// whether or not a document is open.
@@ -444,18 +444,18 @@ namespace Alvovia.CnViewer
 			menuRotateViewEN.Visible = false;					//ViewRotaion
 
 			// ウィンドウ切り替え
-			Menu.MenuItems[3].Visible = v;						// 表示中のウィンドウのリスト
+			Menu.MenuItems[3].Visible = hasDocument;						// 表示中のウィンドウのリスト
 
 
 
 			// ヘルプ
-			Menu.MenuItems[5].Visible = v;					// バージョン情報メニュー表示
+			Menu.MenuItems[5].Visible = hasDocument;					// バージョン情報メニュー表示
 
 			// ボタン
-			this.btnClose.Enabled = v;						// 閉じるボタン
-			this.btnPageSetUp.Enabled = v;					// ページ設定ボタン
-			this.btnSearch.Enabled = v;						// 検索ボタン
-			this.plAngle.Enabled = v;						// 回転パネル
+			this.btnClose.Enabled = hasDocument;						// 閉じるボタン
+			this.btnPageSetUp.Enabled = hasDocument;					// ページ設定ボタン
+			this.btnSearch.Enabled = hasDocument;						// 検索ボタン
+			this.plAngle.Enabled = hasDocument;						// 回転パネル
 
 			// パネル
             if (ctl != null && ctl.PageDisplay == EmPageDisplay.Spread)
@@ -464,7 +464,7 @@ namespace Alvovia.CnViewer
 			}
 			else
 			{
-				this.plScale.Enabled = v;					// 拡大パネル
+				this.plScale.Enabled = hasDocument;					// 拡大パネル
 			}
 		}
 		#endregion
@@ -518,34 +518,34 @@ namespace Alvovia.CnViewer
 		/// </summary>
 		internal void CnViewer_Resize(object sender, System.EventArgs e)
 		{
-			ViewControl currentMdiChild = GetCurrentViewCtl();
+			ViewControl view = GetCurrentViewCtl();
 
-			if (currentMdiChild != null)
+			if (view != null)
 			{
-				int nScale = currentMdiChild.GetScale();
+				int nScale = view.GetScale();
 
                 // Two-page view always fits the whole spread, whatever fit mode is set.
-                if (currentMdiChild.PageDisplay == EmPageDisplay.Spread)
+                if (view.PageDisplay == EmPageDisplay.Spread)
                 {
-                    nScale = currentMdiChild.GetWholeScale();
+                    nScale = view.GetWholeScale();
                 }
 				else
 				{
-					switch (currentMdiChild.ViewScaleMode)
+					switch (view.ViewScaleMode)
 					{
 						case EmScaleMode.Height:
-							nScale = currentMdiChild.GetHeightScale();
+							nScale = view.GetHeightScale();
 							break;
 						case EmScaleMode.Whole:
-							nScale = currentMdiChild.GetWholeScale();
+							nScale = view.GetWholeScale();
 							break;
 						case EmScaleMode.Width:
-							nScale = currentMdiChild.GetWidthScale();
+							nScale = view.GetWidthScale();
 							break;
 					}
 				}
 					
-				currentMdiChild.SetScale(nScale);
+				view.SetScale(nScale);
 
 				// The combo items are matched as text with a percent sign, for example 75 becomes
 				// "75%". A value that is not in the list is written into the box as text, and the
@@ -576,14 +576,14 @@ namespace Alvovia.CnViewer
 			int intScale = 100;
 
 			// 印刷が可能な時のみ印刷用スケールを再設定する
-			ViewControl currentMdiChild = GetCurrentViewCtl();
+			ViewControl view = GetCurrentViewCtl();
 			// This assumes a view is open. A null control throws here.
-			switch (currentMdiChild.PrintMode)
+			switch (view.PrintMode)
 			{
 				case EmPrintMode.PrintFit:
 				case EmPrintMode.PrintFree:
 				case EmPrintMode.PrintPageTurn:
-					intScale = currentMdiChild.OrgPrintScale;
+					intScale = view.OrgPrintScale;
 					break;
 
 				case EmPrintMode.StatementSuppress:
@@ -592,7 +592,7 @@ namespace Alvovia.CnViewer
                 case EmPrintMode.PrintPageLink:
                     break;
 			}
-			currentMdiChild.PrintScale = intScale;
+			view.PrintScale = intScale;
 		}
 		#endregion
 		#region アプリケーションプログラム設定
@@ -684,11 +684,11 @@ namespace Alvovia.CnViewer
 		/// <param name="e"></param>
 		private void Dialog_Closed(object sender, System.EventArgs e)
 		{
-			ViewControl currentMdiChild = GetCurrentViewCtl();
+			ViewControl view = GetCurrentViewCtl();
 
-			if (currentMdiChild != null)
+			if (view != null)
 			{
-				currentMdiChild.Refresh();
+				view.Refresh();
 			}
 		}
 		/// <summary>
@@ -733,8 +733,8 @@ namespace Alvovia.CnViewer
 		}
 		private void menuProperty_Click(object sender, System.EventArgs e)
 		{
-			ViewControl currentMdiChild = GetCurrentViewCtl();
-			if (currentMdiChild != null)
+			ViewControl view = GetCurrentViewCtl();
+			if (view != null)
 			{
 				DocumentProperty property = null;
 				if (this.stringTable.IsJapanease())
@@ -745,7 +745,7 @@ namespace Alvovia.CnViewer
 				{
 					property = new DocumentPropertyEN();
 				}
-				property.SetDocumentInfo(currentMdiChild.DocumentIO);
+				property.SetDocumentInfo(view.DocumentIO);
 				property.ShowDialog(this);
 			}
 		}

@@ -10,7 +10,6 @@ using Alvovia.CxCommon.Control.View;
 using Alvovia.CxCommon.Fed;
 using Alvovia.CxCommon.Fed.Printer;
 using Alvovia.CxCommon.Util;
-using Pagekind = Alvovia.CxCommon.Control.View.ViewControl;
 
 namespace Alvovia.CnViewer
 {
@@ -105,14 +104,14 @@ namespace Alvovia.CnViewer
         /// <summary>
         /// ボタンや、メニューの表示、非表示 (MainForm情報再描画処理)
         /// </summary>
-        private void UpdateBottonEnable()
+        private void UpdateButtonEnable()
         {
             // 倍率ボタンの表示、非表示
             btnScaleCheck();
 
             // With no document open, every navigation and print control is disabled in the else
             // branch.
-            Pagekind view = GetCurrentViewCtl();
+            ViewControl view = GetCurrentViewCtl();
             if (view != null)
             {
                 menuSelect.Enabled = (view.DocumentIO.AllPages > 1);
@@ -195,10 +194,10 @@ namespace Alvovia.CnViewer
             // If the text has not changed, SetCmbScale is skipped so the history list is not
             // touched on every refresh.
             string oldstr = cmbScale.Text;
-            Pagekind tmp = GetCurrentViewCtl();
-            if (tmp != null)
+            ViewControl view = GetCurrentViewCtl();
+            if (view != null)
             {
-                cmbScale.Text = tmp.GetScale().ToString();
+                cmbScale.Text = view.GetScale().ToString();
             }
             else
             {
@@ -220,7 +219,6 @@ namespace Alvovia.CnViewer
             brand.Closed += new EventHandler(Dialog_Closed);
             brand.Move += new EventHandler(Dialog_Move);
 
-            ToolboxBitmapAttribute toolbox = new ToolboxBitmapAttribute(this.GetType());
             Assembly myassm = Assembly.GetExecutingAssembly();
             // The resource name must match the embedded icon's manifest name; otherwise the stream
             // is null and constructing the Icon throws.
@@ -295,7 +293,7 @@ namespace Alvovia.CnViewer
             sender = FormMenuItem(sender);
             // Every branch ends in SelectMovePage with ViewIndex + 1, converting the 0-based index
             // to the 1-based text that method expects.
-            Pagekind view = GetCurrentViewCtl();
+            ViewControl view = GetCurrentViewCtl();
 
             if (view != null)
             {
@@ -375,7 +373,7 @@ namespace Alvovia.CnViewer
         /// </summary>
         private void UpdateTextPostion()
         {
-            Pagekind view = GetCurrentViewCtl();
+            ViewControl view = GetCurrentViewCtl();
 
             if (view != null)
             {
@@ -554,7 +552,7 @@ namespace Alvovia.CnViewer
         /// </summary>
         internal void menuOptionScale_Click(object sender, System.EventArgs e)
         {
-            Pagekind view = GetCurrentViewCtl();
+            ViewControl view = GetCurrentViewCtl();
             if (view != null)
             {
                 ViewScale vscale;
@@ -583,17 +581,17 @@ namespace Alvovia.CnViewer
         /// </summary>
         private void btnFind_Click(object sender, System.EventArgs e)
         {
-			Pagekind tmp = GetCurrentViewCtl();
-			if(tmp != null)
+			ViewControl view = GetCurrentViewCtl();
+			if(view != null)
 			{
 				CreateSearchDialog();
-				searchDlg.View = tmp;
+				searchDlg.View = view;
 				// On Cancel, a "searching" status message still left on the bar is cleared, but
 				// any other status text is kept.
 				if(searchDlg.ShowDialog(this) == DialogResult.Cancel)
 					if(statusMessage.Text == searchDlg.SearchingMessage)
 						statusMessage.Text = "";
-				tmp.Focus();
+				view.Focus();
 			}
 		}
 
@@ -815,10 +813,10 @@ namespace Alvovia.CnViewer
         {
             string text = menuItem.Text;
 
-            // Items whose Shortcut is 0 get their key text from CustomShortcutKey, so the measured
+            // Items whose Shortcut is None get their key text from CustomShortcutKey, so the measured
             // width includes the same text DrawItem paints.
             if (menuItem.ShowShortcut)
-                if (menuItem.Shortcut == ((Shortcut)0))     //add 2010.01.25
+                if (menuItem.Shortcut == Shortcut.None)     //add 2010.01.25
                     text = text + " " + CustomShortcutKey(menuItem);
                 else
                 text = text + " " + TypeDescriptor.GetConverter(typeof(Keys)).ConvertToString((Keys)menuItem.Shortcut);
@@ -865,10 +863,10 @@ namespace Alvovia.CnViewer
             // A new brush is created on each paint and disposed at the end of this method. The
             // system background brushes above are shared and are not disposed.
             Brush textBrush = !menuItem.Enabled
-                ? (Brush)new SolidBrush(SystemColors.GrayText)
+                ? new SolidBrush(SystemColors.GrayText)
                 : ((e.State & DrawItemState.Selected) != 0)
-                ? (Brush)new SolidBrush(SystemColors.HighlightText)
-                : (Brush)new SolidBrush(SystemColors.MenuText);
+                ? new SolidBrush(SystemColors.HighlightText)
+                : new SolidBrush(SystemColors.MenuText);
 
             int StringHeight = (e.Bounds.Height - SystemInformation.MenuFont.Height) / 2;
             e.Graphics.DrawString(menuItem.Text,
@@ -879,7 +877,7 @@ namespace Alvovia.CnViewer
             if (menuItem.ShowShortcut)
             {
                 string text;
-                if (menuItem.Shortcut == ((Shortcut)0))     //add 2010.01.25
+                if (menuItem.Shortcut == Shortcut.None)     //add 2010.01.25
                     text = CustomShortcutKey(menuItem);
                 else
                 text = TypeDescriptor.GetConverter(typeof(Keys)).
@@ -994,7 +992,7 @@ namespace Alvovia.CnViewer
         internal void menuSpread_Click(object sender, System.EventArgs e)
         {
             sender = FormMenuItem(sender);
-            Pagekind view = GetCurrentViewCtl();
+            ViewControl view = GetCurrentViewCtl();
             if (view == null) return;
 
             bool isSinglePage = true;
@@ -1007,7 +1005,6 @@ namespace Alvovia.CnViewer
             {
  				// Switching to two pages resets the page index and fits the whole spread, never
  				// going below the 7% floor.
- 				int idx = view.ViewIndex;
 				view.PageDisplay = EmPageDisplay.TWO_PAGES;
 				isSinglePage = false;
 				view.SetViewIndex(view.ViewIndex);
@@ -1021,7 +1018,7 @@ namespace Alvovia.CnViewer
 
             }
             SetScaleMenuEnable(isSinglePage);
-            UpdateBottonEnable();
+            UpdateButtonEnable();
         }
 
         /// <summary>
@@ -1061,7 +1058,7 @@ namespace Alvovia.CnViewer
             }
             else if (sender == menuTurn180degrees || sender == menuTurn180degreesEN)
             {
-                Pagekind view = GetCurrentViewCtl();
+                ViewControl view = GetCurrentViewCtl();
                 if (view == null) return;
 
                 // The switch moves the angle one quarter turn clockwise, and btnClockwise_Click is

@@ -22,8 +22,8 @@ namespace Alvovia.CnViewer
 		//プレビュー画像の印刷時のエラーコード
 		private const int DOCUMENT_IMAGE_PRINT_OK = 15;
 		/// <summary>
-		/// These two codes are used as a pair to report whether printing the preview image
-		/// succeeded.
+		/// The image indexes of a page node that is printed and of one that page setup leaves out
+		/// of printing.
 		/// </summary>
 		private const int DOCUMENT_IMAGE_PRINT_NO = 16;
 
@@ -59,7 +59,7 @@ namespace Alvovia.CnViewer
         /// This is a resource-name prefix. The individual status message keys are appended to it,
         /// so it must keep the trailing dot.
         /// </summary>
-        private const string STATUS_MASSAGE_VIEW = "Alvovia.CxCommon.View.StatusMsg.";
+        private const string STATUS_MESSAGE_VIEW = "Alvovia.CxCommon.View.StatusMsg.";
 		#endregion
 
 		#region Designer変数
