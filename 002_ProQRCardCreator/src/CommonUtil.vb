@@ -11,7 +11,7 @@ Public Class CommonUtil
             Dim retType As Type = GetType(T)
             If inObject Is Nothing OrElse TypeOf inObject Is DBNull Then
                 If retType.Equals(GetType(String)) Then
-                    Return CType(CType("".Clone, Object), T)
+                    Return CType("".Clone, T)
                 Else
                     Return CType(Nothing, T)
                 End If
@@ -244,7 +244,7 @@ Public Class CommonUtil
 #End Region
 
 #Region "帳票参照関数"
-    Public Shared Sub Open_ReporsViewer(ByVal strFolderName As String, ByVal strOutPutFileName As String)
+    Public Shared Sub Open_ReportsViewer(ByVal strFolderName As String, ByVal strOutPutFileName As String)
         Dim p As New System.Diagnostics.Process
         Try
             p.StartInfo.FileName = System.IO.Path.Combine(strFolderName, "Alvovia.CnViewer.exe")

@@ -40,7 +40,7 @@ Partial Class frmMenu
         Me.pnlQrSelect = New System.Windows.Forms.Panel()
         Me.cmbQrColor = New System.Windows.Forms.ComboBox()
         Me.Label27 = New System.Windows.Forms.Label()
-        Me.btnNorQr = New System.Windows.Forms.Button()
+        Me.btnNotQr = New System.Windows.Forms.Button()
         Me.txtQrCode = New System.Windows.Forms.TextBox()
         Me.Label14 = New System.Windows.Forms.Label()
         Me.rdoText = New System.Windows.Forms.RadioButton()
@@ -470,7 +470,7 @@ Partial Class frmMenu
         Me.pnlQrSelect.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.pnlQrSelect.Controls.Add(Me.cmbQrColor)
         Me.pnlQrSelect.Controls.Add(Me.Label27)
-        Me.pnlQrSelect.Controls.Add(Me.btnNorQr)
+        Me.pnlQrSelect.Controls.Add(Me.btnNotQr)
         Me.pnlQrSelect.Controls.Add(Me.txtQrCode)
         Me.pnlQrSelect.Controls.Add(Me.Label14)
         Me.pnlQrSelect.Controls.Add(Me.rdoText)
@@ -503,17 +503,17 @@ Partial Class frmMenu
         Me.Label27.TabIndex = 9
         Me.Label27.Text = "色を設定"
         '
-        'btnNorQr
+        'btnNotQr
         '
-        Me.btnNorQr.BackColor = System.Drawing.SystemColors.Control
-        Me.btnNorQr.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.btnNorQr.Location = New System.Drawing.Point(195, 79)
-        Me.btnNorQr.Name = "btnNorQr"
-        Me.btnNorQr.Size = New System.Drawing.Size(63, 23)
-        Me.btnNorQr.TabIndex = 7
-        Me.btnNorQr.TabStop = False
-        Me.btnNorQr.Text = "非表示"
-        Me.btnNorQr.UseVisualStyleBackColor = False
+        Me.btnNotQr.BackColor = System.Drawing.SystemColors.Control
+        Me.btnNotQr.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnNotQr.Location = New System.Drawing.Point(195, 79)
+        Me.btnNotQr.Name = "btnNotQr"
+        Me.btnNotQr.Size = New System.Drawing.Size(63, 23)
+        Me.btnNotQr.TabIndex = 7
+        Me.btnNotQr.TabStop = False
+        Me.btnNotQr.Text = "非表示"
+        Me.btnNotQr.UseVisualStyleBackColor = False
         '
         'txtQrCode
         '
@@ -1384,7 +1384,7 @@ Partial Class frmMenu
     Friend WithEvents Label23 As System.Windows.Forms.Label
     Friend WithEvents btnDispSet As System.Windows.Forms.Button
     Friend WithEvents btnPrintSet As System.Windows.Forms.Button
-    Friend WithEvents btnNorQr As System.Windows.Forms.Button
+    Friend WithEvents btnNotQr As System.Windows.Forms.Button
     Friend WithEvents btnFileDelete As System.Windows.Forms.Button
     Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripMenuItem

@@ -123,40 +123,40 @@ Partial Public Class frmMenu
         ' separator, so it must start with a backslash. GetFiles throws if the folder is missing,
         ' which aborts loading.
         Dim curFileFolder As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) + ConfigurationManager.AppSettings("BusinessCurFolder")
-        jpgFiles = System.IO.Directory.GetFiles(curFileFolder, "*.png")
-        Array.Sort(jpgFiles)
+        pngFiles = System.IO.Directory.GetFiles(curFileFolder, "*.png")
+        Array.Sort(pngFiles)
         TreeBusinessNode.Nodes.Clear()
         TreeBusinessNode.Text = ConfigurationManager.AppSettings("BusinessCurFolder").Replace("\", "")
         TreeBusinessNode.Tag = String.Empty
         ' The node collection was cleared just above, so Nodes(i) is the node for file i. Each
         ' child Tag holds the full path, while the folder node's Tag is empty.
-        For i = 0 To jpgFiles.Length - 1
-            TreeBusinessNode.Nodes.Add(System.IO.Path.GetFileNameWithoutExtension(jpgFiles(i)))
-            TreeBusinessNode.Nodes(i).Tag = jpgFiles(i)
+        For i = 0 To pngFiles.Length - 1
+            TreeBusinessNode.Nodes.Add(System.IO.Path.GetFileNameWithoutExtension(pngFiles(i)))
+            TreeBusinessNode.Nodes(i).Tag = pngFiles(i)
         Next i
         treeTemplate.Nodes.Add(TreeBusinessNode)
 
         curFileFolder = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) + ConfigurationManager.AppSettings("PersonalCurFolder")
-        jpgFiles = System.IO.Directory.GetFiles(curFileFolder, "*.png")
-        Array.Sort(jpgFiles)
+        pngFiles = System.IO.Directory.GetFiles(curFileFolder, "*.png")
+        Array.Sort(pngFiles)
         TreePersonNode.Nodes.Clear()
         TreePersonNode.Text = ConfigurationManager.AppSettings("PersonalCurFolder").Replace("\", "")
         TreePersonNode.Tag = String.Empty
-        For i = 0 To jpgFiles.Length - 1
-            TreePersonNode.Nodes.Add(System.IO.Path.GetFileNameWithoutExtension(jpgFiles(i)))
-            TreePersonNode.Nodes(i).Tag = jpgFiles(i)
+        For i = 0 To pngFiles.Length - 1
+            TreePersonNode.Nodes.Add(System.IO.Path.GetFileNameWithoutExtension(pngFiles(i)))
+            TreePersonNode.Nodes(i).Tag = pngFiles(i)
         Next i
         treeTemplate.Nodes.Add(TreePersonNode)
 
         curFileFolder = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) + ConfigurationManager.AppSettings("SilhouetteCurFolder")
-        jpgFiles = System.IO.Directory.GetFiles(curFileFolder, "*.png")
-        Array.Sort(jpgFiles)
+        pngFiles = System.IO.Directory.GetFiles(curFileFolder, "*.png")
+        Array.Sort(pngFiles)
         TreeSilhouetteNode.Nodes.Clear()
         TreeSilhouetteNode.Text = ConfigurationManager.AppSettings("SilhouetteCurFolder").Replace("\", "")
         TreeSilhouetteNode.Tag = String.Empty
-        For i = 0 To jpgFiles.Length - 1
-            TreeSilhouetteNode.Nodes.Add(System.IO.Path.GetFileNameWithoutExtension(jpgFiles(i)))
-            TreeSilhouetteNode.Nodes(i).Tag = jpgFiles(i)
+        For i = 0 To pngFiles.Length - 1
+            TreeSilhouetteNode.Nodes.Add(System.IO.Path.GetFileNameWithoutExtension(pngFiles(i)))
+            TreeSilhouetteNode.Nodes(i).Tag = pngFiles(i)
         Next i
         treeTemplate.Nodes.Add(TreeSilhouetteNode)
 
@@ -206,7 +206,7 @@ Partial Public Class frmMenu
         ' The grab offset is measured the way ComLabel_MouseMove places the item, so dragging
         ' keeps the item under the same point of the cursor.
         Dim mousePos As Size = Me.PointToClient(Cursor.Position)
-        txtMoveSize = New Size(mousePos.Width - Me.picPreview.Left - sender.Left, mousePos.Height - Me.picPreview.Top - sender.Top)
+        dragOffset = New Size(mousePos.Width - Me.picPreview.Left - sender.Left, mousePos.Height - Me.picPreview.Top - sender.Top)
         Me.Cursor = Cursors.SizeAll
     End Sub
 
@@ -223,7 +223,7 @@ Partial Public Class frmMenu
             ' is shifted by picPreview's origin before the location is set.
             mousePos.Height = mousePos.Height - Me.picPreview.Top
             mousePos.Width = mousePos.Width - Me.picPreview.Left
-            sender.Location = CType(mousePos, Point) - txtMoveSize
+            sender.Location = CType(mousePos, Point) - dragOffset
         End If
     End Sub
 
@@ -300,7 +300,7 @@ Partial Public Class frmMenu
         End Select
 
         btnNotDisp.Text = "非表示"
-        btnNorQr.Text = "非表示"
+        btnNotQr.Text = "非表示"
         btnNotImage.Text = "非表示"
 
         fdCommon.Font = sender.Font

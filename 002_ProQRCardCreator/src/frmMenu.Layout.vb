@@ -228,13 +228,13 @@ Partial Public Class frmMenu
 
     '非表示　ＱＲコード----------------------------------------------------------
 
-    Private Sub btnNorQr_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNorQr.Click
+    Private Sub btnNorQr_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNotQr.Click
 
         If pnlQrCode.Visible = True Then
-            btnNorQr.Text = "表示"
+            btnNotQr.Text = "表示"
             pnlQrCode.Visible = False
         Else
-            btnNorQr.Text = "非表示"
+            btnNotQr.Text = "非表示"
             pnlQrCode.Visible = True
         End If
 
@@ -327,7 +327,6 @@ Partial Public Class frmMenu
                             CType(hCtrl, Panel).Width = CType(lvSearchItem.Items(i).SubItems(5).Text, Integer)
                             CType(hCtrl, Panel).BackColor = Color.Transparent
 
-                            Dim strTag As String = lvSearchItem.Items(i).SubItems(7).Text
                             hItm = FindControl(Me, lvSearchItem.Items(i).SubItems(7).Text)
                             If Not hItm Is Nothing Then
                                 CType(hItm, RadioButton).Checked = True
@@ -421,16 +420,16 @@ Partial Public Class frmMenu
     Private Sub btnOpenFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOpenFile.Click
 
         '呼び出し
-        Dim dicTemplate As New DirectoryInfo(Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location) & System.Configuration.ConfigurationManager.AppSettings("DataBaseCurFolder"))
+        Dim dirTemplate As New DirectoryInfo(Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location) & System.Configuration.ConfigurationManager.AppSettings("DataBaseCurFolder"))
 
         ' The folder is the executable's folder plus the DataBaseCurFolder setting, joined without
         ' a separator, so the setting must start with one.
-        If Not Directory.Exists(dicTemplate.FullName) Then
-            Directory.CreateDirectory(dicTemplate.FullName)
+        If Not Directory.Exists(dirTemplate.FullName) Then
+            Directory.CreateDirectory(dirTemplate.FullName)
         End If
 
         ' CSV files in subfolders count too. The dialog is shown only if at least one CSV exists.
-        Dim cFiles() As System.IO.FileInfo = dicTemplate.GetFiles("*.csv", System.IO.SearchOption.AllDirectories)
+        Dim cFiles() As System.IO.FileInfo = dirTemplate.GetFiles("*.csv", System.IO.SearchOption.AllDirectories)
         If cFiles.Length = 0 Then
             MessageBox.Show("保存ファイルが１件もありません。", "ガイドメッセージ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub

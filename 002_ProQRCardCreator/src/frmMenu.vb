@@ -45,7 +45,7 @@ Partial Public Class frmMenu
     ''' 動かす間隔(pixel)
     ''' </summary>
     ''' <remarks></remarks>
-    Private txtMoveSize As Size
+    Private dragOffset As Size
 
     ''' <summary>
     ''' 表示項目リスト
@@ -57,7 +57,7 @@ Partial Public Class frmMenu
     ''' 開いているファイル
     ''' </summary>
     ''' <remarks></remarks>
-    Private jpgFiles() As String
+    Private pngFiles() As String
 
 #End Region
 

@@ -92,7 +92,7 @@ Public Class frmPrintTemplate
     ''' <summary>
     ''' Controls with TabStop False keep their colour. sender is late-bound here.
     ''' </summary>
-    Private Sub Set_ComTextRisetColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbFileName.Leave, chkLineOk.Leave
+    Private Sub Set_ComTextResetColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbFileName.Leave, chkLineOk.Leave
         If sender.TabStop = False Then Exit Sub
         sender.BackColor = Color.Empty
     End Sub
@@ -109,15 +109,15 @@ Public Class frmPrintTemplate
     End Sub
 
     Private Sub frm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' 13 is Enter and 27 is Escape. Enter moves focus forward and Shift+Enter moves it back.
+        ' Enter moves focus forward and Shift+Enter moves it back.
         ' Escape always moves back. With Ctrl held, nothing happens.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             If e.Control = False Then
                 Me.SelectNextControl(Me.ActiveControl, Not e.Shift, True, True, True)
             End If
 
 
-        ElseIf e.KeyCode = 27 Then
+        ElseIf e.KeyCode = Keys.Escape Then
             If e.Control = False Then
                 Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
             End If
@@ -247,8 +247,7 @@ Public Class frmPrintTemplate
 
                             DirectCast(MyCnControl, Panel).BackColor = Color.Transparent
 
-                            Dim strQrRadio As String = lvSearchItem.Items(iRow).SubItems(7).Text ''QrCodeTextRadioセット
-                            Dim cnRadio As Control = FindControl(Me, lvSearchItem.Items(iRow).SubItems(7).Text)
+                            Dim cnRadio As Control = FindControl(Me, lvSearchItem.Items(iRow).SubItems(7).Text) ''QrCodeTextRadioセット
                             If cnRadio IsNot Nothing Then DirectCast(cnRadio, RadioButton).Checked = True
 
                             If DirectCast(MyCnControl, Panel).Text = "" Then
@@ -279,25 +278,25 @@ Public Class frmPrintTemplate
 
                             ' The style flags are combined. For example, Bold and Underline set
                             ' gives Bold Or Underline.
-                            Dim strStyle As Drawing.FontStyle = Nothing
+                            Dim eStyle As Drawing.FontStyle = Nothing
                             If lvSearchItem.Items(iRow).SubItems(6).Text = "True" Then
-                                strStyle = FontStyle.Bold
+                                eStyle = FontStyle.Bold
                             Else
-                                strStyle = FontStyle.Regular
+                                eStyle = FontStyle.Regular
                             End If
                             If lvSearchItem.Items(iRow).SubItems(7).Text = "True" Then
-                                strStyle = strStyle Or FontStyle.Italic
+                                eStyle = eStyle Or FontStyle.Italic
                             End If
                             If lvSearchItem.Items(iRow).SubItems(8).Text = "True" Then
-                                strStyle = strStyle Or FontStyle.Underline
+                                eStyle = eStyle Or FontStyle.Underline
                             End If
                             If lvSearchItem.Items(iRow).SubItems(9).Text = "True" Then
-                                strStyle = strStyle Or FontStyle.Strikeout
+                                eStyle = eStyle Or FontStyle.Strikeout
                             End If
 
                             ' Charset 128 matches the fonts set in the designer. Field 5 is the
                             ' size in points.
-                            DirectCast(MyCnControl, Label).Font = New Font(lvSearchItem.Items(iRow).SubItems(4).Text, CSng(lvSearchItem.Items(iRow).SubItems(5).Text), strStyle, GraphicsUnit.Point, CType(128, Byte))
+                            DirectCast(MyCnControl, Label).Font = New Font(lvSearchItem.Items(iRow).SubItems(4).Text, CSng(lvSearchItem.Items(iRow).SubItems(5).Text), eStyle, GraphicsUnit.Point, CType(128, Byte))
 
                             DirectCast(MyCnControl, Label).ForeColor = Color.FromName(lvSearchItem.Items(iRow).SubItems(10).Text) ''Color 
                             DirectCast(MyCnControl, Label).BackColor = Color.FromName(lvSearchItem.Items(iRow).SubItems(11).Text) ''BackColor 
@@ -424,11 +423,11 @@ Public Class frmPrintTemplate
     Private Function sendPrintCoreports() As Boolean
         Try
             Dim strAppPath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location)
-            Dim strDsiFile As String = "Card_" & Now.ToString("yyyyMMdd_HHmm") & ".rsi"
-            Dim strDseFormFile As String = "フォーム縦.rse"
+            Dim strRsiFile As String = "Card_" & Now.ToString("yyyyMMdd_HHmm") & ".rsi"
+            Dim strRseFormFile As String = "フォーム縦.rse"
 
             Dim _cnCoreport As Alvovia.CnDraw.CnDraw = Nothing
-            Dim CnStreamOutJob As New CnFileOutJob(Alvovia.CnDraw.Constants.ConFileType.Rsi, strDsiFile)
+            Dim CnStreamOutJob As New CnFileOutJob(Alvovia.CnDraw.Constants.ConFileType.Rsi, strRsiFile)
             Dim Rsi As Document.CnBinaryDocument = CnStreamOutJob.Document
             Rsi.Compress = True
             Dim blnPreview As Boolean = False
@@ -444,7 +443,7 @@ Public Class frmPrintTemplate
                 _cnCoreport.DocumentPath = strToFolder
 
                 ' The form file is looked up in the Coreports folder under the exe folder.
-                Dim fmCoreport As CnForm = _cnCoreport.OpenForm(strDseFormFile)
+                Dim fmCoreport As CnForm = _cnCoreport.OpenForm(strRseFormFile)
                 Try
                     Call _cnCoreport.StartJob(CnStreamOutJob)
                     _cnCoreport.ActiveJobs(0).CnPrinter.SetFormSize(fmCoreport)
@@ -480,7 +479,7 @@ Public Class frmPrintTemplate
 
             ' The viewer opens only if output was written.
             If blnPreview = True Then
-                Call CommonUtil.Open_ReporsViewer(strAppPath, strToFolder & strDsiFile)
+                Call CommonUtil.Open_ReportsViewer(strAppPath, strToFolder & strRsiFile)
             End If
             Return blnPreview
 

@@ -75,7 +75,7 @@ Public Class DesignerTests
 
         f.btnNotDisp.PerformClick()
         Press(f.pnlQrCode)
-        f.btnNorQr.PerformClick()
+        f.btnNotQr.PerformClick()
         Assert.False(f.pnlQrCode.Visible)
         f.btnDispSet.PerformClick()
         Assert.True(f.Label2.Visible AndAlso f.pnlQrCode.Visible)
@@ -139,7 +139,7 @@ Public Class DesignerTests
         Dim shot As New Bitmap(f.pnlQrCode.Width, f.pnlQrCode.Height)
         f.pnlQrCode.DrawToBitmap(shot, New Rectangle(Point.Empty, shot.Size))
         Assert.Contains(Enumerable.Range(0, shot.Width).Select(Function(x) shot.GetPixel(x, shot.Height \ 3).ToArgb()), Function(c) c = Color.Red.ToArgb())
-        f.btnNorQr.PerformClick()
+        f.btnNotQr.PerformClick()
         Assert.False(f.pnlQrCode.Visible)
         ' With its prefix cleared, the whole e-mail label is the address.
         Press(f.Label10)
