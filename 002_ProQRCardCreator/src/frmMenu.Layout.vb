@@ -228,7 +228,7 @@ Partial Public Class frmMenu
 
     '非表示　ＱＲコード----------------------------------------------------------
 
-    Private Sub btnNorQr_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNotQr.Click
+    Private Sub btnNotQr_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNotQr.Click
 
         If pnlQrCode.Visible = True Then
             btnNotQr.Text = "表示"
